@@ -1,0 +1,71 @@
+Namespace ZenbeNix
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAlarmType As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAlarm As System.Windows.Forms.CheckBox
+    Friend WithEvents cboCameraOfMotion As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMotionRecording As System.Windows.Forms.CheckBox
+    Friend WithEvents palEMail As System.Windows.Forms.Panel
+    Friend WithEvents txtMailPWD As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtMailID As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtMailTo As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtMailFrom As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtMailHost As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnApplyMail As System.Windows.Forms.Button
+    Friend WithEvents palSMS As System.Windows.Forms.Panel
+    Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents palSchedule As System.Windows.Forms.Panel
+    Friend WithEvents btnApplySchedule As System.Windows.Forms.Button
+    Friend WithEvents tabSchedule As System.Windows.Forms.TabControl
+    Friend WithEvents TabDates As System.Windows.Forms.TabPage
+    Friend WithEvents TabDays As System.Windows.Forms.TabPage
+    Friend WithEvents cboSchedule As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnAddDatesSchedule As System.Windows.Forms.Button
+    Friend WithEvents lvDatesSchedule As System.Windows.Forms.ListView
+    Friend WithEvents BtnDelDatesSchedule As System.Windows.Forms.Button
+    Friend WithEvents btnClearTemp As System.Windows.Forms.Button
+    Friend WithEvents lvDaysSchedule As System.Windows.Forms.ListView
+    Friend WithEvents btnFetchTemp As System.Windows.Forms.Button
+    Friend WithEvents btnPasteTemp As System.Windows.Forms.Button
+    Friend WithEvents tabDaysSchedule As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents palAccount As System.Windows.Forms.Panel
+    Friend WithEvents grpAdmin As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAdminPWD As System.Windows.Forms.TextBox
+    Friend WithEvents lblAdminPWD As System.Windows.Forms.Label
+    Friend WithEvents txtAdminID As System.Windows.Forms.TextBox
+    Friend WithEvents lblAdminID As System.Windows.Forms.Label
+    Friend WithEvents btnApplyAccound As System.Windows.Forms.Button
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkEnableProxy As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBypassProxy As System.Windows.Forms.CheckBox
+    Friend WithEvents lblProxyPort As System.Windows.Forms.Label
+    Friend WithEvents txtProxyPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblProxyServer As System.Windows.Forms.Label
+    Friend WithEvents txtProxyServer As System.Windows.Forms.TextBox
+    Friend WithEvents FolderDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents nudRecycleSize As System.Windows.Forms.NumericUpDown
+End Class
+End Namespace
