@@ -8,7 +8,6 @@ Public Class frmAddCamera
 	Private bSearch As Boolean
 	
 	
-	Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 	
 	Private Sub frmAddCamera_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		

@@ -7,7 +7,6 @@ Public Class frmFullScreen
     Public Cambg(15) As Panel
     Public skCam(15) As AxACTIVESKINLib.AxSkinForm
     Public nnn As Integer
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Private Sub frmFullScreen_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.Visible = True

@@ -2,10 +2,6 @@ Namespace ZenbeNix
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Sleep blocks the calling thread, which here is the UI thread.
-    ''' </summary>
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Private Sub btnApplyRecording_Click(sender As System.Object, e As System.EventArgs)
         Dim I As Integer

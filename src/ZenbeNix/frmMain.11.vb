@@ -2,11 +2,6 @@ Namespace ZenbeNix
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Blocks the calling thread. It is only called from Cam0_CameraEvent, which runs on the UI
-    ''' thread, so the window freezes for the pause.
-    ''' </summary>
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
 #Region " Windows Form Designer generated code "
 

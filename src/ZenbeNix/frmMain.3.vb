@@ -301,7 +301,7 @@ Partial Public Class frmMain
         End If
         ' logo.bmp must exist in the program folder, otherwise the Bitmap constructor throws and
         ' Init stops here.
-        bgPanel = New System.Drawing.Bitmap(szPath2 & "logo.bmp")
+        bgPanel = New System.Drawing.Bitmap(szPath2.Replace("\", IO.Path.DirectorySeparatorChar) & "logo.bmp")
         ' Silver pixels in the logo become transparent.
         bgPanel.MakeTransparent(System.Drawing.Color.Silver)
         Panel1.BackgroundImage = bgPanel

@@ -89,12 +89,6 @@ Partial Public Class frmMain
     '---Declare API---
     Public Declare Function GetShortPathName Lib "kernel32" Alias "GetShortPathNameA" (ByVal lpszLongPath As String, ByVal lpszShortPath As String, ByVal cchBuffer As Integer) As Integer
     ''' <summary>
-    ''' Sleep blocks the calling thread and pumps no messages. Called on the UI thread, it freezes
-    ''' painting, Forms timers and the ActiveX camera controls for the whole interval. Sleep(0) only
-    ''' gives up the rest of the current time slice.
-    ''' </summary>
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Int32)
-    ''' <summary>
     ''' Like GetShortPathNameA above, this binds the ANSI entry point, so command text is converted
     ''' to the system code page. Characters outside that code page, for example in a sound file
     ''' path, cannot be passed through unchanged. When a reply is wanted, lpstrReturnString must be

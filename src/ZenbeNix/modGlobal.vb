@@ -43,4 +43,36 @@ Module modGlobal
 
 
 End Module
+''' <summary>
+''' Program-wide state and settings; ViewMode 0 to 3 are the 1, 4, 9 and 16 layouts and 4 is scan.
+''' </summary>
+Public Structure stSysInfo
+    Public ActiveCam, LastActiveCam, ViewMode, LoginMode As Integer
+    Public SettingMode, FullScreenMode, ScanMode, LockMode, AddCamWnd, LoginWnd As Boolean
+    Public CamCount, ScanDelay, ScanIndex, MotionSensitivity, FileSize, MailInterval, ReservedSpace As Integer
+    Public RecycleSize As Long
+    Public EnableRecycle, EnableProxyServer, BypassLocalIP As Boolean
+    Public ProxyServerPort As Integer
+    Public SnapshotPath, Profile, RecordPath, ProxyServerHost, MailFile, MailFrom, MailHost, MailID, MailPWD, MailSubject, MailTo, AdminID, AdminPWD As String
+End Structure
+
+Public Structure stCamInfo
+    Public RemoteHost, UserName, Password, Name, Location, MacAddress, MusicFile As String
+    Public Port, Index, Sensitivity, Sensitivity0, Sensitivity1, Sensitivity2, AlarmType, PrevViewhWnd, PrevViewWidth, PrevViewHeight, DaysTotalSchedule As Integer
+    Public IsAssign, Alarm, SendMail, IsSendMail, TriggerOut, MotionRecording, EnableRecycle, IsRecord, IsScheduleRecord, IsMotionRecord, IsListen, IsTalk, IsShowMotionText As Boolean
+    Public LastSendMailTime, MotionTextTime As Date
+End Structure
+
+''' <summary>
+''' Type 0 is a date range (Index into the slot's ranges), 1 the weekly grid (IndexoOfDay is the half hour).
+''' </summary>
+Public Structure stScheduleRecordingInfo
+    Public Type, Index, DayOfWeek, IndexoOfDay As Integer
+End Structure
+
+Public Enum ViewMode
+    OneView = 0
+    FourView = 1
+    NineView = 2
+End Enum
 End Namespace
