@@ -26,7 +26,6 @@ Public Class frmAddDateSchedule
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim dtStart As Date, dtStop As Date
 
-        m_bAddNewDatesSchedule = True
         m_dNewStartDate = dtpStart.Text
         m_dNewStopDate = dtpStop.Text
         m_iNewStartHour = nudStartHour.Value
@@ -43,6 +42,7 @@ Public Class frmAddDateSchedule
             MsgBox("Invalid schedule .", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
+        m_bAddNewDatesSchedule = True
         Me.Close()
     End Sub
 

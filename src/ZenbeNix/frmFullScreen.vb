@@ -156,7 +156,7 @@ Public Class frmFullScreen
                 If i <> SysInfo.LastActiveCam Then
                     frmMain.Cam(SysInfo.LastActiveCam).StopAudioTalk()
                 End If
-                If CamInfo(m_iCamNo(i)).IsListen = True Then frmMain.Cam(i).FocusCamera = True Else frmMain.Cam(i).FocusCamera = False
+                If CamInfo(i).IsListen = True Then frmMain.Cam(i).FocusCamera = True Else frmMain.Cam(i).FocusCamera = False
             Else
                 frmMain.Cam(i).FocusCamera = False
             End If

@@ -3,7 +3,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub btnApplyRecording_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnApplyRecording_Click(sender As System.Object, e As System.EventArgs) Handles btnApplyRecording.Click
         Dim I As Integer
         Dim strRecordPath As String
         Dim strMotionRecordPath As String
@@ -64,9 +64,9 @@ Partial Public Class frmMain
                 My.Computer.FileSystem.CreateDirectory(strMotionRecordPath)
             End If
 
-            Cam(I).RecordPath = strRecordPath
-            Cam(I).MotionRecordPath = strMotionRecordPath
-            Cam(I).RecFileSize = SysInfo.FileSize
+            Cam(m_iCamNo(I)).RecordPath = strRecordPath
+            Cam(m_iCamNo(I)).MotionRecordPath = strMotionRecordPath
+            Cam(m_iCamNo(I)).RecFileSize = SysInfo.FileSize
 
             ' chkRecycleN belongs to list position N-1. Only positions 0 to 15 have a box, so a
             ' later position gets no recycle setting here.
@@ -105,11 +105,11 @@ Partial Public Class frmMain
                     CamInfo(m_iCamNo(15)).EnableRecycle = chkRecycle16.Checked
             End Select
 
-            If CamInfo(I).IsAssign AndAlso (CamInfo(I).IsRecord Or CamInfo(I).IsScheduleRecord) Then
-                If CamInfo(I).EnableRecycle Then
-                    PutStatusText(CamInfo(I).Index, "Recycle", "On")
+            If CamInfo(m_iCamNo(I)).IsAssign AndAlso (CamInfo(m_iCamNo(I)).IsRecord Or CamInfo(m_iCamNo(I)).IsScheduleRecord) Then
+                If CamInfo(m_iCamNo(I)).EnableRecycle Then
+                    PutStatusText(I, "Recycle", "On")
                 Else
-                    PutStatusText(CamInfo(I).Index, "Recycle", "Off")
+                    PutStatusText(I, "Recycle", "Off")
                 End If
             End If
             If Not CamInfo(m_iCamNo(I)).IsRecord And Not CamInfo(m_iCamNo(I)).IsScheduleRecord And Not CamInfo(m_iCamNo(I)).IsMotionRecord Then
@@ -142,7 +142,7 @@ Partial Public Class frmMain
                 StopMusicFile(0)
 
                 ' In scan mode, picking a row does not change the active camera.
-                If Not SysInfo.ScanMode Then
+                If SysInfo.ViewMode <> 4 Then
                     ' m_iCamNo maps a list position to a camera number, and CamInfo(...).Index
                     ' maps back.
                     SysInfo.ActiveCam = m_iCamNo(e.ItemIndex)
@@ -170,7 +170,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnApplyProxy_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnApplyProxy_Click(sender As System.Object, e As System.EventArgs) Handles btnApplyProxy.Click
         If chkEnableProxy.Checked Then
             SysInfo.EnableProxyServer = True
             SysInfo.ProxyServerHost = Trim(txtProxyServer.Text)
@@ -269,8 +269,8 @@ Partial Public Class frmMain
         If cIndex > -1 Then
             lvDatesSchedule.Items.Clear()
 
-            If m_iTotalDatesSch(cIndex) > 0 Then
-                For I = 0 To m_iTotalDatesSch(cIndex) - 1
+            If m_iTotalDatesSch(m_iCamNo(cIndex)) > 0 Then
+                For I = 0 To m_iTotalDatesSch(m_iCamNo(cIndex)) - 1
                     lvDatesSchedule.Items.Add(Trim(I + 1))
                     lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStartDate(I + (5 * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
                     lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStopDate(I + (5 * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
@@ -459,11 +459,11 @@ Partial Public Class frmMain
                         SysInfo.LastActiveCam = SysInfo.ActiveCam
                         Index = CamInfo(SysInfo.ActiveCam).Index
 
-                        Select Case SysInfo.ActiveCam
+                        Select Case Index
                             Case Is < 9
-                                SysInfo.ActiveCam = 9
+                                Index = 9
                             Case Is < 16
-                                SysInfo.ActiveCam = 0
+                                Index = 0
                         End Select
 
                         SysInfo.ActiveCam = m_iCamNo(Index)
@@ -475,7 +475,7 @@ Partial Public Class frmMain
             ' Selecting the row raises ItemSelectionChanged, which applies the camera change, so
             ' this runs only when the camera actually changed.
             If SysInfo.ActiveCam <> SysInfo.LastActiveCam Then
-                lvAllCameraStatus.Items(SysInfo.ActiveCam).Selected = True
+                lvAllCameraStatus.Items(CamInfo(SysInfo.ActiveCam).Index).Selected = True
             End If
         End If
     End Sub

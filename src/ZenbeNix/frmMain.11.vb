@@ -79,7 +79,7 @@ Partial Public Class frmMain
             End Select
             ' The list is reselected only when the active camera really changed, which avoids a
             ' redundant selection event.
-            If SysInfo.ActiveCam <> SysInfo.LastActiveCam Then lvAllCameraStatus.Items(SysInfo.ActiveCam).Selected = True
+            If SysInfo.ActiveCam <> SysInfo.LastActiveCam Then lvAllCameraStatus.Items(CamInfo(SysInfo.ActiveCam).Index).Selected = True
         End If
     End Sub
 
@@ -133,7 +133,7 @@ Partial Public Class frmMain
         WriteULViewProfile()
     End Sub
 
-    Private Sub btnApplyOther_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnApplyOther_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyOther.Click
         SysInfo.ScanDelay = nudScanDelay.Value
         ' ScanDelay is in seconds and Interval in milliseconds, so 5 becomes 5000. Timer.Interval
         ' must be at least 1, so a scan delay of 0 cannot be applied here.
@@ -169,7 +169,7 @@ Partial Public Class frmMain
     ''' Clicks on viewers with no camera assigned are ignored. LastActiveCam changes only when a
     ''' different viewer is clicked, so clicking the active one twice keeps the earlier camera.
     ''' </summary>
-    Private Sub vpCam0_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam0.Click
         If CamInfo(0).IsAssign Then
             If SysInfo.ActiveCam <> 0 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 0
@@ -179,7 +179,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam1.Click
         If CamInfo(1).IsAssign Then
             If SysInfo.ActiveCam <> 1 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 1
@@ -187,7 +187,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam2.Click
         If CamInfo(2).IsAssign Then
             If SysInfo.ActiveCam <> 2 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 2
@@ -195,7 +195,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam3.Click
         If CamInfo(3).IsAssign Then
             If SysInfo.ActiveCam <> 3 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 3
@@ -203,7 +203,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam4.Click
         If CamInfo(4).IsAssign Then
             If SysInfo.ActiveCam <> 4 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 4
@@ -211,7 +211,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam5_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam5.Click
         If CamInfo(5).IsAssign Then
             If SysInfo.ActiveCam <> 5 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 5
@@ -219,7 +219,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam6_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam6.Click
         If CamInfo(6).IsAssign Then
             If SysInfo.ActiveCam <> 6 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 6
@@ -227,7 +227,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam7_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam7.Click
         If CamInfo(7).IsAssign Then
             If SysInfo.ActiveCam <> 7 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 7
@@ -235,7 +235,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam8_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam8.Click
         If CamInfo(8).IsAssign Then
             If SysInfo.ActiveCam <> 8 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 8
@@ -243,7 +243,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam9_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam9.Click
         If CamInfo(9).IsAssign Then
             If SysInfo.ActiveCam <> 9 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 9
@@ -251,7 +251,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam10_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam10.Click
         If CamInfo(10).IsAssign Then
             If SysInfo.ActiveCam <> 10 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 10
@@ -259,7 +259,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam11_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam11.Click
         If CamInfo(11).IsAssign Then
             If SysInfo.ActiveCam <> 11 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 11
@@ -267,7 +267,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam12_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam12.Click
         If CamInfo(12).IsAssign Then
             If SysInfo.ActiveCam <> 12 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 12
@@ -275,7 +275,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam13_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam13.Click
         If CamInfo(13).IsAssign Then
             If SysInfo.ActiveCam <> 13 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 13
@@ -283,7 +283,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam14_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam14.Click
         If CamInfo(14).IsAssign Then
             If SysInfo.ActiveCam <> 14 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 14
@@ -291,7 +291,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub vpCam15_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub vpCam15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vpCam15.Click
         If CamInfo(15).IsAssign Then
             If SysInfo.ActiveCam <> 15 Then SysInfo.LastActiveCam = SysInfo.ActiveCam
             SysInfo.ActiveCam = 15

@@ -282,7 +282,7 @@ errHandler:
         End If
     End Sub
 
-    Private Sub btnApplyMotion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnApplyMotion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyMotion.Click
 
         If cboCameraOfMotion.Items.Count > 0 Then
             If cboCameraOfMotion.SelectedIndex > -1 And cboCameraOfMotion.SelectedIndex < cboCameraOfMotion.Items.Count Then
@@ -343,7 +343,7 @@ errHandler:
         End If
     End Sub
 
-    Private Sub btnAlarmBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlarmBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlarmBrowse.Click
         OpenFileDialog.FileName = ""
         OpenFileDialog.InitialDirectory = My.Application.Info.DirectoryPath
         OpenFileDialog.Title = "Select a file to play"
@@ -514,7 +514,7 @@ errHandler:
                 If iDiff > 5 Then
 
                     PutStatusText(i, "Motion", "Off")
-                    If SysInfo.ActiveCam = i Then StopMusicFile(i)
+                    If SysInfo.ActiveCam = m_iCamNo(i) Then StopMusicFile(i)
                 End If
             End If
         Next
@@ -528,7 +528,7 @@ errHandler:
         If tabSchedule.SelectedIndex = 0 Then
             If iType > -1 Then
                 lvDatesSchedule.Items.Clear()
-                If m_iTotalDatesSch(iType) > 0 Then
+                If m_iTotalDatesSch(m_iCamNo(iType)) > 0 Then
 
                     For j = 0 To m_iTotalDatesSch(m_iCamNo(iType)) - 1
                         lvDatesSchedule.Items.Add(Trim(j + 1))

@@ -322,6 +322,7 @@ Partial Public Class frmMain
 
             ' 60 * 10000 = 600,000 ms, which is ten minutes.
             tmrStart.Interval = 60 * 10000
+            tmrStart.Enabled = True
         End If
 
         ' Cleared after the first pass, so later ticks only poll sensitivity.

@@ -153,8 +153,8 @@ Partial Public Class frmMain
 
                 ' Focus is given only when the camera is assigned and listening. In every other
                 ' case it is cleared, so at most one camera holds focus.
-                If CamInfo(CType(m_iCamNo(i), Integer)).IsAssign Then
-                    If CamInfo(CType(m_iCamNo(i), Integer)).IsListen Then
+                If CamInfo(i).IsAssign Then
+                    If CamInfo(i).IsListen Then
                         '-----------------
                         ' focus on this camera
                         '-----------------
@@ -347,7 +347,7 @@ Partial Public Class frmMain
     End Sub
 
     '--------------------------------------------------------------------------------------------------------
-    Private Sub btnAddNewCamera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddNewCamera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddCamera.Click
         Dim count As Integer
 
         count = lvCamList.Items.Count

@@ -650,7 +650,7 @@ Partial Public Class frmMain
 
                     CamStartRecord(m_iCamNo(i), 0, 0, 0)
 
-                    If i = SysInfo.ActiveCam Then
+                    If m_iCamNo(i) = SysInfo.ActiveCam Then
                         cmdRecord.Image = My.Resources._002_b
                     End If
 

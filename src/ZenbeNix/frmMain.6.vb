@@ -359,10 +359,10 @@ Partial Public Class frmMain
     Private Sub cmdRecord_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRecord.Click
         If SysInfo.SettingMode = True Or SysInfo.LockMode = True Then Exit Sub
         If SysInfo.CamCount <= 0 Then Exit Sub
-        If CamInfo(CInt(m_iCamNo(SysInfo.ActiveCam))).IsAssign = False Then Exit Sub
+        If CamInfo(SysInfo.ActiveCam).IsAssign = False Then Exit Sub
 
         If CamInfo(SysInfo.ActiveCam).IsRecord Then
-            CamStopRecord(CInt(m_iCamNo(SysInfo.ActiveCam)), 0, 0, 0)
+            CamStopRecord(SysInfo.ActiveCam, 0, 0, 0)
             ' The mouse is over the button at click time, so the hover image for "not recording"
             ' is set, matching cmdRecord_MouseHover.
             cmdRecord.Image = My.Resources._002_c
@@ -374,7 +374,7 @@ Partial Public Class frmMain
                     'Do the recycle 
                     'If recycle is done, then start recording 
                     If DoRecycle(SysInfo.ActiveCam) Then
-                        CamStartRecord(CInt(m_iCamNo(SysInfo.ActiveCam)), 0, 0, 0)
+                        CamStartRecord(SysInfo.ActiveCam, 0, 0, 0)
                         ' d is the hover image for "recording", as in cmdRecord_MouseHover.
                         ' cmdRecord_MouseLeave later swaps it for b.
                         cmdRecord.Image = My.Resources._002_d
@@ -383,7 +383,7 @@ Partial Public Class frmMain
                     'Check the last resource
                     If CheckOneCameraFolderSpace(SysInfo.ActiveCam) > 0 Then
                         'Start recording the data immediately
-                        CamStartRecord(CInt(m_iCamNo(SysInfo.ActiveCam)), 0, 0, 0)
+                        CamStartRecord(SysInfo.ActiveCam, 0, 0, 0)
                         cmdRecord.Image = My.Resources._002_d
                     End If
                 End If
@@ -526,7 +526,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Assigning Now() to Text converts the date to a string in the current culture's format.
     ''' </summary>
-    Private Sub tmrTime_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub tmrTime_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrTime.Tick
         lblTime.Text = Now()
     End Sub
 End Class

@@ -223,11 +223,11 @@ L0:
 	End Function
 #End Region
 #Region "Camera properities"
-	Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 		Call WriteCameraProfile()
 	End Sub
 	
-	Private Sub btnSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAs.Click
 		SaveFileDialog.Filter = "INI File(*.inii)|*.ini"
 		SaveFileDialog.FileName = "Temp.ini"
 		If SaveFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -237,7 +237,7 @@ L0:
 		End If
 	End Sub
 	
-	Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
 		Dim iCam As Integer
 		OpenFileDialog.Filter = "INI File(*.inii)|*.ini"
 		OpenFileDialog.FileName = "Temp.ini"
@@ -435,7 +435,7 @@ L0:
 		
 	End Sub
 	
-	Private Sub btnRecodPathBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnRecodPathBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRecodPathBrowse.Click
 		Dim DriveInfo As IO.DriveInfo
 		
 		FolderDialog.SelectedPath = My.Application.Info.DirectoryPath
