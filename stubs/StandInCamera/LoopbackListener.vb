@@ -10,12 +10,14 @@ Namespace StandIn
         Private ReadOnly _listener As TcpListener
         Private ReadOnly _handler As Action(Of TcpClient)
         Private ReadOnly _clients As New List(Of TcpClient)
+        Private ReadOnly _port As Integer
         Private _stopped As Boolean
 
         Public Sub New(ByVal port As Integer, ByVal handler As Action(Of TcpClient))
             _handler = handler
             _listener = New TcpListener(IPAddress.Loopback, port)
             _listener.Start()
+            _port = CType(_listener.LocalEndpoint, IPEndPoint).Port ' kept: after Stop the listener forgets it
             Dim t As New Thread(AddressOf AcceptLoop)
             t.IsBackground = True
             t.Start()
@@ -23,30 +25,32 @@ Namespace StandIn
 
         Public ReadOnly Property Port As Integer
             Get
-                Return CType(_listener.LocalEndpoint, IPEndPoint).Port
+                Return _port
             End Get
         End Property
 
         Private Sub AcceptLoop()
             Do
-                Dim client As TcpClient
+                Dim client As TcpClient = Nothing
                 Try
                     client = _listener.AcceptTcpClient()
                 Catch ex As Exception
                     If _stopped Then Return
                     Thread.Sleep(50) ' a failed accept is not fatal: try again
+                    Continue Do
                 End Try
                 SyncLock _clients
                     If _stopped Then client.Close() : Return
                     _clients.Add(client)
                 End SyncLock
-                Dim t As New Thread(Sub() Serve(client))
+                Dim t As New Thread(AddressOf Serve)
                 t.IsBackground = True
-                t.Start()
+                t.Start(client)
             Loop
         End Sub
 
-        Private Sub Serve(ByVal client As TcpClient)
+        Private Sub Serve(ByVal state As Object)
+            Dim client = CType(state, TcpClient)
             Try
                 client.ReceiveTimeout = 10000
                 client.SendTimeout = 10000
