@@ -206,4 +206,29 @@ Public Class CameraTests
         Assert.Equal(1, mail.Received)
         mail.Stop()
     End Sub
+    <Fact>
+    Public Sub MusicAlarmPlaysTheChosenFileWhileMotionLasts()
+        Dim music As String = IO.Path.Combine(Dir, "alarm.wav")
+        IO.File.WriteAllBytes(music, New Byte(43) {})
+        Dim a As StandIn.CameraServer = Camera()
+        UseCameras("admin", a)
+        Page("Motion Configuration")
+        OnUi(Sub()
+                 Main.chkAlarm.Checked = True
+                 Main.cboAlarmType.SelectedIndex = 1
+             End Sub)
+        Dim browse As IAsyncResult = ClickLater(Main.btnAlarmBrowse)
+        AnswerFile(music)
+        Done(browse)
+        Click(Main.btnApplyMotion)
+        Dim profile As String = IO.File.ReadAllText(OnUi(Function() SysInfo.Profile))
+        Assert.Contains("AlarmType=1" & vbCrLf, profile)
+        Assert.Contains("MusicFile=" & music & vbCrLf, profile)
+        LeaveSettings()
+
+        a.Motion = True
+        WaitUntil(Function() Said().Contains("SearchDev: playing music " & music))
+        a.Motion = False
+        WaitUntil(Function() Said().Contains("SearchDev: stopped music " & music), 20)
+    End Sub
 End Class
