@@ -39,7 +39,8 @@ Public Module Program
             Threading.Thread.Sleep(100)
             m_Main = Application.OpenForms.OfType(Of frmMain)().FirstOrDefault()
         End While
-        WaitUntil(Function() m_Main.Visible)
+        ' Invoke can run while Load is still creating windows: wait for Init's last step.
+        WaitUntil(Function() m_Main.Visible AndAlso m_Main.tmrStart.Enabled, 30)
     End Sub
 
     ''' <summary>What the stand-ins said on standard output since the program started.</summary>
