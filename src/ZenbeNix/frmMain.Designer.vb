@@ -2641,7 +2641,7 @@ Partial Class frmMain
         Me.lblTime.BackColor = System.Drawing.Color.Transparent
         Me.lblTime.Location = New System.Drawing.Point(44, 22)
         Me.lblTime.Name = "lblTime"
-        Me.lblTime.Size = New System.Drawing.Size(135, 12)
+        Me.lblTime.Size = New System.Drawing.Size(135, 16)
         Me.lblTime.TabIndex = 1
         '
         'pgbHDD
