@@ -17,6 +17,16 @@ Public Class CameraTests
         OnUi(Sub() handler.Invoke(Main, {Main.Cam(slot), New AxULVIEWACTIVEXLib._IULVEvents_CameraEventEvent(param1, param2)}))
     End Sub
 
+    ''' <summary>Lets the ten-minute start timer tick now, which reads the cameras' motion sensitivities.</summary>
+    Private Shared Sub ReadMotionSensitivities()
+        OnUi(Sub()
+                 CamInfo(0).Sensitivity0 = 0
+                 Main.tmrStart.Interval = 100
+             End Sub)
+        WaitUntil(Function() CamInfo(0).Sensitivity0 = 50)
+        OnUi(Sub() Main.tmrStart.Interval = 60 * 10000)
+    End Sub
+
     <Fact>
     Public Sub SavedCamerasShowLiveVideoAndLinkStatus()
         Dim a As StandIn.CameraServer = Camera(), b As StandIn.CameraServer = Camera()
@@ -173,6 +183,7 @@ Public Class CameraTests
         Assert.Contains("MotionRecording=True", profile)
         Assert.Contains("SendMail=True", profile)
         LeaveSettings()
+        ReadMotionSensitivities()
 
         a.Motion = True
         WaitUntil(Function() Main.lvAllCameraStatus.Items(0).SubItems(6).Text = "MD")
@@ -225,6 +236,7 @@ Public Class CameraTests
         Assert.Contains("AlarmType=1" & vbCrLf, profile)
         Assert.Contains("MusicFile=" & music & vbCrLf, profile)
         LeaveSettings()
+        ReadMotionSensitivities()
 
         a.Motion = True
         WaitUntil(Function() Said().Contains("SearchDev: playing music " & music))
