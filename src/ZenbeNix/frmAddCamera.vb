@@ -14,10 +14,11 @@ Public Class frmAddCamera
 		m_bFirst = True
 	End Sub
 	
-	Private Sub frmAddCamera_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+	Private Sub frmAddCamera_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
 		
-		' Activated fires each time the form regains focus; m_bFirst, set in Load, limits the
-		' column setup and first search to the first activation.
+		' Activated fires each time the form regains focus (and, with no window manager, never;
+		' so Shown runs it too); m_bFirst, set in Load, limits the column setup and first search
+		' to the first call.
 		If m_bFirst = True Then
 			
 			' Add columns.

@@ -266,6 +266,8 @@ L0:
 			For iCam = 0 To 15
 				ClearCamera(iCam)
 				m_iTotalDatesSch(iCam) = 0
+				m_iCamNo(iCam) = iCam
+				CamInfo(iCam).Index = iCam
 				
 			Next iCam
 			
