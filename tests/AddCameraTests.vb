@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Text.RegularExpressions
-Imports ZenbeNix
-
 Public Class AddCameraTests
     ''' <summary>Opens Settings › Camera List › Add New Camera (searching these cameras) and waits until its first search completes.</summary>
     Private Function OpenAddDialog(ByRef pending As IAsyncResult, ParamArray ByVal searched() As StandIn.CameraServer) As frmAddCamera

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports ZenbeNix
-
 Public Class CameraTests
     Private Shared Function Folder(ByVal cam As StandIn.CameraServer, ByVal kind As String) As String
         Return IO.Path.Combine(Dir, "127.0.0.1_" & cam.Port, kind)
@@ -51,7 +48,7 @@ Public Class CameraTests
         Assert.Equal(New Rectangle(441, 5, 213, 160), OnUi(Function() Main.vpCam2.Bounds))
         Assert.True(OnUi(Function() Main.vpCam8.Visible AndAlso Not Main.vpCam9.Visible))
         Click(Main.cmdViewMode16)
-        Assert.Equal(New Rectangle(496, 376, 160, 120), OnUi(Function() Main.vpCam15.Bounds))
+        WaitUntil(Function() Main.vpCam15.Bounds = New Rectangle(496, 376, 160, 120), 3)
         Click(Main.cmdViewMode1)
         Assert.Equal(New Rectangle(10, 10, 640, 480), OnUi(Function() Main.vpCam0.Bounds))
         Assert.False(OnUi(Function() Main.vpCam1.Visible))

@@ -1,5 +1,3 @@
-Imports ZenbeNix
-
 ''' <summary>Runs last (see ExitLast): closing the window ends the program.</summary>
 Public Class ExitTests
     <Fact>

@@ -1,5 +1,3 @@
-Imports ZenbeNix
-
 Public Class ProfileTests
     <Fact>
     Public Sub SaveAsAndLoadRebuildTheCamerasFromAProfile()

@@ -1,7 +1,5 @@
 ' Test helper: starts ZenbeNix the way a user does (its own entry point, on its own UI thread),
 ' runs steps on that thread, answers its dialogs and plays stand-in cameras for it.
-Imports System.Reflection
-Imports ZenbeNix
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 <Assembly: TestCollectionOrderer("ExitLast", "Tests")>

@@ -1,5 +1,3 @@
-Imports ZenbeNix
-
 Public Class SettingsTests
     <Fact>
     Public Sub EachTreeNodeShowsItsPageAndLeavingWritesULView()

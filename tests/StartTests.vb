@@ -1,5 +1,3 @@
-Imports ZenbeNix
-
 Public Class StartTests
     <Fact>
     Public Sub StartsWithNoSettingsFilesAndCompletesInit()

@@ -1,5 +1,3 @@
-Imports ZenbeNix
-
 Public Class ViewTests
     Private Shared Function Cameras(ByVal n As Integer) As StandIn.CameraServer()
         Return Enumerable.Range(0, n).Select(Function(i) Camera()).ToArray()

@@ -149,7 +149,7 @@ Partial Public Class frmMain
 
         sMotionDir = sPath & "\" & Cam(iCam).RemoteHost & "_" & Cam(iCam).RemotePort.ToString & "\MotionRecordingFile"
 
-        If Not My.Computer.FileSystem.DirectoryExists(sNormalDir) Then My.Computer.FileSystem.CreateDirectory(sNormalDir)
+        If Not My.Computer.FileSystem.DirectoryExists(sMotionDir) Then My.Computer.FileSystem.CreateDirectory(sMotionDir)
 
         ' GetFolder raises an error when the folder does not exist, and that error is handled by
         ' errHandler.

@@ -58,11 +58,10 @@ Partial Public Class frmMain
                                     CamStartRecord(m_iCamNo(iCam), 1, 0, 0)
                                     cmdRecord.Image = My.Resources._002_d
                                 Else
-                                    PutStatusText(CamInfo(SysInfo.ActiveCam).Index, "Record", "DiskFull")
+                                    PutStatusText(iCam, "Record", "DiskFull")
                                 End If
                                 ScheduleInfo(m_iCamNo(iCam)).Type = 0
                                 ScheduleInfo(m_iCamNo(iCam)).Index = inx
-                                CamStartRecord(m_iCamNo(iCam), 1, 0, 0)
                                 bExist = True
                                 Exit For
                             End If
@@ -105,8 +104,8 @@ Partial Public Class frmMain
                 Else
                     bExist = False
                     dNowTime = Now
-                    ' A weekly-slot recording is only stopped here while the weekday matches the
-                    ' one stored when it started.
+                    ' A half hour ends on the day it starts, so once the weekday differs from the
+                    ' one stored when it started, the slot is over.
                     If dNowTime.DayOfWeek = ScheduleInfo(m_iCamNo(iCam)).DayOfWeek Then
                         iDSchIndex = ScheduleInfo(m_iCamNo(iCam)).IndexoOfDay
                         ' The section is turned back into its start time: section 29 gives hour 14
@@ -133,7 +132,7 @@ Partial Public Class frmMain
                             CamStopRecord(m_iCamNo(iCam), 1, 0, 0)
                         End If
                     Else
-                        bExist = True
+                        CamStopRecord(m_iCamNo(iCam), 1, 0, 0)
                     End If
 
                 End If
