@@ -128,9 +128,12 @@ Public Module Program
         Later(Sub() login.btnOK.PerformClick())
     End Sub
 
-    ''' <summary>A stand-in camera on a free loopback port.</summary>
+    ''' <summary>A stand-in camera on a free loopback port, with no recordings left from an earlier one.</summary>
     Public Function Camera() As StandIn.CameraServer
-        Return StandIn.CameraServer.Start(0)
+        Dim cam As StandIn.CameraServer = StandIn.CameraServer.Start(0)
+        Dim recordings As String = IO.Path.Combine(Dir, "127.0.0.1_" & cam.Port)
+        If IO.Directory.Exists(recordings) Then IO.Directory.Delete(recordings, True)
+        Return cam
     End Function
 
     ''' <summary>

@@ -260,12 +260,9 @@ Public Class ScheduleTests
         End Try
     End Sub
 
-    ''' <summary>Stand-in cameras with no recordings left from earlier runs, loaded as the camera list.</summary>
+    ''' <summary>Stand-in cameras loaded as the camera list.</summary>
     Private Shared Function Cameras(ByVal count As Integer) As StandIn.CameraServer()
         Dim cams As StandIn.CameraServer() = Enumerable.Range(0, count).Select(Function(i) Camera()).ToArray()
-        For Each c As StandIn.CameraServer In cams
-            If IO.Directory.Exists(CameraFolder(c)) Then IO.Directory.Delete(CameraFolder(c), True)
-        Next
         UseCameras("admin", cams)
         Return cams
     End Function
