@@ -27,18 +27,25 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
-    Public Sub AProfileOfAnotherProgramLoadsNoCamera()
+    Public Sub AProfileOfAnotherProgramOrADamagedOneIsRefusedAndTheCamerasStay()
         Dim a As StandIn.CameraServer = Camera()
         UseCameras("admin", a)
-        Dim other As String = IO.Path.Combine(Dir, "Other.ini")
+        Dim other As String = IO.Path.Combine(Dir, "Other.ini"), damaged As String = IO.Path.Combine(Dir, "Damaged.ini")
         IO.File.WriteAllText(other, "[General]" & vbCrLf & "Title=Other" & vbCrLf & "TotalCamera=1" & vbCrLf & "[Camera0]" & vbCrLf & "RemotePort=1" & vbCrLf)
+        IO.File.WriteAllText(damaged, "[General]" & vbCrLf & "Title=ZenbeNix" & vbCrLf & "TotalCamera=four" & vbCrLf)
         Page("Camera List")
-        Dim load As IAsyncResult = ClickLater(Main.btnLoad)
-        AnswerFile(other)
-        Assert.Equal("Invalid profile.", Answer("OK"))
-        Done(load)
+        For Each refused As String() In {({other, "Invalid profile."}), ({damaged, "Failed to read profile."})}
+            Dim load As IAsyncResult = ClickLater(Main.btnLoad)
+            AnswerFile(refused(0))
+            Assert.Equal(refused(1), Answer("OK"))
+            Done(load)
+        Next
+        Click(Main.btnSave)
         LeaveSettings()
         Assert.Equal(a.Port, OnUi(Function() CamInfo(0).Port))
         Assert.Equal(1, OnUi(Function() Main.lvAllCameraStatus.Items.Count))
+        Dim saved As String = IO.File.ReadAllText(OnUi(Function() SysInfo.Profile))
+        Assert.Contains("TotalCamera=1" & vbCrLf, saved)
+        Assert.Contains("RemotePort=" & a.Port & vbCrLf, saved)
     End Sub
 End Class

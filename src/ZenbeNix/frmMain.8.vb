@@ -35,7 +35,7 @@ Partial Public Class frmMain
                 vRet = .EntryGet("General", "Profile")
                 If vRet Is Nothing Then
                     ' Without a Profile entry the camera profile is Camera.ini beside the
-                    ' executable. TestCameraProfile restores this same path when a profile fails.
+                    ' executable.
                     SysInfo.Profile = My.Application.Info.DirectoryPath & "\Camera.ini"
                 Else
                     SysInfo.Profile = vRet
@@ -246,7 +246,7 @@ errHandle:
                     sSysInfo.CamCount = vRet
                 End If
 
-                For i = 0 To SysInfo.CamCount - 1
+                For i = 0 To sSysInfo.CamCount - 1
                     ' Str puts a leading space before a non-negative number and Trim$ removes it.
                     ' For example, i = 3 gives section "Camera3".
                     sSec = "Camera" + Trim$(Str(i))
@@ -417,13 +417,13 @@ errHandle:
         sIni = Nothing
         TestCameraProfile = -1
         Exit Function
-' Any conversion error in the profile lands here. Besides returning 1, it changes global state:
-' SysInfo.Profile is reset to Camera.ini beside the executable and SysInfo.CamCount to 0.
+' Any conversion error in the profile lands here. Only the local copy sSysInfo is reset: the
+' profile path becomes Camera.ini beside the executable and the camera count 0.
 errHandle:
         sIni = Nothing
 
-        SysInfo.Profile = My.Application.Info.DirectoryPath & "\Camera.ini"
-        SysInfo.CamCount = 0
+        sSysInfo.Profile = My.Application.Info.DirectoryPath & "\Camera.ini"
+        sSysInfo.CamCount = 0
         TestCameraProfile = 1
         'Error profile
     End Function
