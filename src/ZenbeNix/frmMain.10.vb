@@ -145,6 +145,7 @@ Partial Public Class frmMain
                 If SysInfo.ViewMode <> 4 Then
                     ' m_iCamNo maps a list position to a camera number, and CamInfo(...).Index
                     ' maps back.
+                    If SysInfo.ActiveCam <> m_iCamNo(e.ItemIndex) Then SysInfo.LastActiveCam = SysInfo.ActiveCam
                     SysInfo.ActiveCam = m_iCamNo(e.ItemIndex)
                     HnadleActiveCamChange(SysInfo.ActiveCam, 1)
                 End If
