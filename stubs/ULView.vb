@@ -41,7 +41,7 @@ Namespace AxULVIEWACTIVEXLib
         Private ReadOnly m_RecLock As New Object()              ' the recordings and the latest frame
         Private m_Session As Integer                            ' Stop drops events posted before it
         Private m_Run As Integer                                ' Play and Stop end the running worker
-        Private m_Disposed, m_Playing, m_Listening As Boolean
+        Private m_Disposed, m_Playing, m_Listening, m_Focus As Boolean
         Private m_Record, m_MotionRecord As AviWriter
         Private m_Frame As Byte()                               ' latest JPEG from the camera
         Private m_FrameWidth, m_FrameHeight As Integer
@@ -64,7 +64,6 @@ Namespace AxULVIEWACTIVEXLib
         Public Property PreviewHWND As Integer
         Public Property PreviewWidth As Integer
         Public Property PreviewHeight As Integer
-        Public Property FocusCamera As Boolean
         Public Property RecordPath As String = ""
         Public Property MotionRecordPath As String = ""
         Public Property RecFileSize As Integer
@@ -212,6 +211,17 @@ Namespace AxULVIEWACTIVEXLib
             If Not m_Listening AndAlso m_Playing Then Say("listening")
             m_Listening = True
         End Sub
+
+        ''' <summary>The focused camera's sound is played: a listening camera says when it gains or loses the focus.</summary>
+        Public Property FocusCamera As Boolean
+            Get
+                Return m_Focus
+            End Get
+            Set(ByVal value As Boolean)
+                If value <> m_Focus AndAlso m_Listening AndAlso m_Playing Then Say(If(value, "heard", "no longer heard"))
+                m_Focus = value
+            End Set
+        End Property
 
         Public Sub StopAudioListen()
             If m_Listening AndAlso m_Playing Then Say("stopped listening")
