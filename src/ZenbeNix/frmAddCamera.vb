@@ -237,6 +237,7 @@ Public Class frmAddCamera
 				frmLogin.txtUserName.Text = ""
 				frmLogin.txtPwd.Text = ""
 				frmLogin.ShowDialog()
+				frmLogin.Dispose()
 				If SysInfo.LoginWnd Then
 					
 					frmMain.CamTest.RemoteHost = TmpCamInfo.RemoteHost
@@ -319,6 +320,7 @@ Public Class frmAddCamera
 			frmLogin.txtUserName.Text = ""
 			frmLogin.txtPwd.Text = ""
 			frmLogin.ShowDialog()
+			frmLogin.Dispose()
 			If SysInfo.LoginWnd Then
 				
 				'-- fix the problem.

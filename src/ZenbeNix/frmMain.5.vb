@@ -712,6 +712,7 @@ Partial Public Class frmMain
                     frmLogin.txtPwd.Text = ""
                     m_bBypassButton = True
                     frmLogin.ShowDialog()
+                    frmLogin.Dispose()
                     If SysInfo.LoginWnd Then
                         SysInfo.LockMode = False
                         LockButton(True)
