@@ -83,7 +83,7 @@ Partial Class frmAddDateSchedule
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(191, 18)
+        Me.Label5.Location = New System.Drawing.Point(207, 18)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(29, 12)
         Me.Label5.TabIndex = 11
@@ -103,16 +103,16 @@ Partial Class frmAddDateSchedule
         Me.nudStopMinute.Location = New System.Drawing.Point(268, 36)
         Me.nudStopMinute.Maximum = New Decimal(New Integer() {59, 0, 0, 0})
         Me.nudStopMinute.Name = "nudStopMinute"
-        Me.nudStopMinute.Size = New System.Drawing.Size(39, 22)
+        Me.nudStopMinute.Size = New System.Drawing.Size(48, 22)
         Me.nudStopMinute.TabIndex = 8
         Me.nudStopMinute.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'nudStopHour
         '
-        Me.nudStopHour.Location = New System.Drawing.Point(193, 36)
+        Me.nudStopHour.Location = New System.Drawing.Point(209, 36)
         Me.nudStopHour.Maximum = New Decimal(New Integer() {23, 0, 0, 0})
         Me.nudStopHour.Name = "nudStopHour"
-        Me.nudStopHour.Size = New System.Drawing.Size(39, 22)
+        Me.nudStopHour.Size = New System.Drawing.Size(48, 22)
         Me.nudStopHour.TabIndex = 7
         Me.nudStopHour.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -120,7 +120,7 @@ Partial Class frmAddDateSchedule
         '
         Me.dtpStop.Location = New System.Drawing.Point(17, 36)
         Me.dtpStop.Name = "dtpStop"
-        Me.dtpStop.Size = New System.Drawing.Size(152, 22)
+        Me.dtpStop.Size = New System.Drawing.Size(184, 22)
         Me.dtpStop.TabIndex = 6
         '
         'GroupBox10
@@ -150,7 +150,7 @@ Partial Class frmAddDateSchedule
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(191, 18)
+        Me.Label3.Location = New System.Drawing.Point(207, 18)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(29, 12)
         Me.Label3.TabIndex = 11
@@ -170,16 +170,16 @@ Partial Class frmAddDateSchedule
         Me.nudStartMinute.Location = New System.Drawing.Point(268, 36)
         Me.nudStartMinute.Maximum = New Decimal(New Integer() {59, 0, 0, 0})
         Me.nudStartMinute.Name = "nudStartMinute"
-        Me.nudStartMinute.Size = New System.Drawing.Size(39, 22)
+        Me.nudStartMinute.Size = New System.Drawing.Size(48, 22)
         Me.nudStartMinute.TabIndex = 4
         Me.nudStartMinute.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'nudStartHour
         '
-        Me.nudStartHour.Location = New System.Drawing.Point(193, 36)
+        Me.nudStartHour.Location = New System.Drawing.Point(209, 36)
         Me.nudStartHour.Maximum = New Decimal(New Integer() {23, 0, 0, 0})
         Me.nudStartHour.Name = "nudStartHour"
-        Me.nudStartHour.Size = New System.Drawing.Size(39, 22)
+        Me.nudStartHour.Size = New System.Drawing.Size(48, 22)
         Me.nudStartHour.TabIndex = 3
         Me.nudStartHour.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -187,7 +187,7 @@ Partial Class frmAddDateSchedule
         '
         Me.dtpStart.Location = New System.Drawing.Point(17, 36)
         Me.dtpStart.Name = "dtpStart"
-        Me.dtpStart.Size = New System.Drawing.Size(152, 22)
+        Me.dtpStart.Size = New System.Drawing.Size(184, 22)
         Me.dtpStart.TabIndex = 2
         '
         'btnOK
