@@ -151,8 +151,6 @@ Partial Public Class frmMain
 
         If Not My.Computer.FileSystem.DirectoryExists(sMotionDir) Then My.Computer.FileSystem.CreateDirectory(sMotionDir)
 
-        ' GetFolder raises an error when the folder does not exist, and that error is handled by
-        ' errHandler.
         Folder1 = SearchFiles.GetFolder(sMotionDir)
         dMotFolderSize = Folder1.Size
 
