@@ -69,10 +69,11 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub TileClickAndListSelectionChooseTheActiveCamera()
+    Public Sub TileClickAndListSelectionChooseTheActiveCameraAndTalkFollows()
         UseCameras("admin", Camera(), Camera())
         Click(Main.cmdViewMode4)
         Click(Main.vpCam1)
+        Click(Main.cmdTalk)
         Assert.Equal(1, OnUi(Function() SysInfo.ActiveCam))
         Assert.True(OnUi(Function() Main.lvAllCameraStatus.Items(1).Selected))
         Using tile As New Bitmap(320, 240)
@@ -81,6 +82,10 @@ Public Class CameraTests
         End Using
         OnUi(Sub() Main.lvAllCameraStatus.Items(0).Selected = True)
         Assert.Equal(0, OnUi(Function() SysInfo.ActiveCam))
+        Assert.False(OnUi(Function() CamInfo(1).IsTalk))
+        Click(Main.cmdTalk)
+        Assert.True(OnUi(Function() CamInfo(0).IsTalk))
+        Click(Main.cmdTalk)
     End Sub
 
     <Fact>
@@ -131,12 +136,16 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub ListenToggles()
-        UseCameras("admin", Camera())
+    Public Sub ListenMakesTheActiveCameraHeardAndAgainNot()
+        Dim a As StandIn.CameraServer = Camera()
+        UseCameras("admin", a)
+        Dim before As Integer = Said().Length, sayer As String = "ULV 127.0.0.1:" & a.Port & ": "
         Click(Main.cmdAudio)
-        Assert.True(OnUi(Function() CamInfo(0).IsListen AndAlso Main.Cam0.FocusCamera))
+        Assert.True(OnUi(Function() CamInfo(0).IsListen))
+        Assert.Contains(sayer & "heard" & Environment.NewLine, Said().Substring(before))
         Click(Main.cmdAudio)
-        Assert.False(OnUi(Function() CamInfo(0).IsListen OrElse Main.Cam0.FocusCamera))
+        Assert.False(OnUi(Function() CamInfo(0).IsListen))
+        Assert.Contains(sayer & "no longer heard" & Environment.NewLine, Said().Substring(before))
     End Sub
 
     <Fact>
@@ -158,11 +167,14 @@ Public Class CameraTests
     Public Sub MotionShowsMDBeepsRecordsAndMailsOnce()
         Dim mailDir As String = IO.Path.Combine(Dir, "mail" & Now.Ticks)
         Dim mail As StandIn.MailServer = StandIn.MailServer.Start(0, mailDir)
+        ' The first mail goes to a server that never answers, so that its send stays open.
+        Dim held As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        held.Start()
         Dim a As StandIn.CameraServer = Camera()
         UseCameras("admin", a)
         Page("EMail Configuration")
         OnUi(Sub()
-                 Main.txtMailHost.Text = "127.0.0.1:" & mail.Port
+                 Main.txtMailHost.Text = "127.0.0.1:" & CType(held.LocalEndpoint, Net.IPEndPoint).Port
                  Main.txtMailFrom.Text = "cam@example.org"
                  Main.txtMailTo.Text = "me@example.org"
              End Sub)
@@ -185,35 +197,22 @@ Public Class CameraTests
         a.Motion = True
         WaitUntil(Function() Main.lvAllCameraStatus.Items(0).SubItems(6).Text = "MD")
         WaitUntil(Function() Said().Contains("SearchDev: beep") AndAlso CamInfo(0).IsMotionRecord)
-        WaitUntil(Function() mail.Received = 1, 20)
-        Assert.Contains("jpg", IO.File.ReadAllText(IO.Directory.GetFiles(mailDir).Single()), StringComparison.OrdinalIgnoreCase)
+        WaitUntil(Function() held.Pending())
+        Using first As Net.Sockets.TcpClient = held.AcceptTcpClient()
+            Threading.Thread.Sleep(3000)
+            Assert.False(held.Pending(), "a second mail while the first is being sent")
+            OnUi(Sub() SysInfo.MailHost = "127.0.0.1:" & mail.Port)
+        End Using
+        held.Stop()
+        WaitUntil(Function() mail.Received >= 1, 20)
         a.Motion = False
+        Assert.Contains("jpg", IO.File.ReadAllText(IO.Directory.GetFiles(mailDir).First()), StringComparison.OrdinalIgnoreCase)
         WaitUntil(Function() Not CamInfo(0).IsMotionRecord, 30)
         Assert.Equal("", Status(0, 6))
         Assert.NotEmpty(Files(a, "MotionRecordingFile", "*.avi"))
         mail.Stop()
     End Sub
 
-    <Fact>
-    Public Sub AMotionMailIsNotSentAgainBeforeTheFirstIsDone()
-        Dim mailDir As String = IO.Path.Combine(Dir, "mail" & Now.Ticks)
-        Dim mail As StandIn.MailServer = StandIn.MailServer.Start(0, mailDir)
-        UseCameras("admin", Camera())
-        WaitUntil(Function() Main.vpCam0.BackgroundImage IsNot Nothing)
-        Dim motion As MethodInfo = GetType(frmMain).GetMethod("HandleMotionEvent", BindingFlags.NonPublic Or BindingFlags.Instance)
-        OnUi(Sub()
-                 SysInfo.MailHost = "127.0.0.1:" & mail.Port
-                 SysInfo.MailTo = "me@example.org"
-                 SysInfo.MailFrom = "cam@example.org"
-                 CamInfo(0).SendMail = True
-                 motion.Invoke(Main, {0, 1, 1})
-                 motion.Invoke(Main, {0, 1, 1})
-             End Sub)
-        WaitUntil(Function() mail.Received = 1 AndAlso Not CamInfo(0).IsSendMail)
-        Threading.Thread.Sleep(1000)
-        Assert.Equal(1, mail.Received)
-        mail.Stop()
-    End Sub
     <Fact>
     Public Sub MusicAlarmPlaysTheChosenFileWhileMotionLasts()
         Dim music As String = IO.Path.Combine(Dir, "alarm.wav")

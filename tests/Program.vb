@@ -15,7 +15,7 @@ Public Module Program
         End Get
     End Property
 
-    ''' <summary>The running main form; the program is started, with no settings files, on first use.</summary>
+    ''' <summary>The running main form; started on first use, with a Camera.ini of two stand-in cameras and no ULView.ulv.</summary>
     Public ReadOnly Property Main As frmMain
         Get
             If m_Main Is Nothing Then Start()
@@ -24,9 +24,10 @@ Public Module Program
     End Property
 
     Private Sub Start()
-        For Each f As String In {"ULView.ulv", "Camera.ini", "Temp.jpg"}
+        For Each f As String In {"ULView.ulv", "Temp.jpg"}
             IO.File.Delete(IO.Path.Combine(Dir, f))
         Next
+        IO.File.WriteAllText(IO.Path.Combine(Dir, "Camera.ini"), CameraProfile("admin", {Camera(), Camera()}))
         Console.SetOut(IO.TextWriter.Synchronized(New Tee(m_Said, Console.Out)))
         Dim ui As New Threading.Thread(Sub() GetType(frmMain).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
         ui.SetApartmentState(Threading.ApartmentState.STA)
@@ -142,17 +143,22 @@ Public Module Program
     ''' </summary>
     Public Function UseCameras(ByVal password As String, ParamArray ByVal cameras() As StandIn.CameraServer) As String
         Dim profile As String = IO.Path.Combine(Dir, "Test" & cameras.Length & ".ini")
-        Dim text As New Text.StringBuilder("[General]" & vbCrLf & "Title=ZenbeNix" & vbCrLf & "TotalCamera=" & cameras.Length & vbCrLf)
-        For i As Integer = 0 To cameras.Length - 1
-            text.Append("[Camera" & i & "]" & vbCrLf & "RemoteHost=127.0.0.1" & vbCrLf & "RemotePort=" & cameras(i).Port & vbCrLf & "s1=admin" & vbCrLf & "s2=" & password & vbCrLf)
-        Next
-        IO.File.WriteAllText(profile, text.ToString())
+        IO.File.WriteAllText(profile, CameraProfile(password, cameras))
         Page("Camera List")
         Dim load As IAsyncResult = ClickLater(Main.btnLoad)
         AnswerFile(profile)
         Done(load)
         LeaveSettings()
         Return profile
+    End Function
+
+    ''' <summary>A camera profile listing these cameras (user admin).</summary>
+    Private Function CameraProfile(ByVal password As String, ByVal cameras() As StandIn.CameraServer) As String
+        Dim text As New Text.StringBuilder("[General]" & vbCrLf & "Title=ZenbeNix" & vbCrLf & "TotalCamera=" & cameras.Length & vbCrLf)
+        For i As Integer = 0 To cameras.Length - 1
+            text.Append("[Camera" & i & "]" & vbCrLf & "RemoteHost=127.0.0.1" & vbCrLf & "RemotePort=" & cameras(i).Port & vbCrLf & "s1=admin" & vbCrLf & "s2=" & password & vbCrLf)
+        Next
+        Return text.ToString()
     End Function
 
     ''' <summary>Enters Settings (if needed) and selects the tree node with that text.</summary>
@@ -207,11 +213,11 @@ Friend Class Tee
     End Sub
 End Class
 
-''' <summary>Runs the exit test after all the others, since it ends the program.</summary>
+''' <summary>Runs the start test first, before any other changes the cameras, and the exit test last, since it ends the program.</summary>
 Public Class ExitLast
     Implements ITestCollectionOrderer
 
     Public Function OrderTestCollections(ByVal collections As IEnumerable(Of ITestCollection)) As IEnumerable(Of ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
-        Return collections.OrderBy(Function(c) c.DisplayName.Contains("ExitTests")).ThenBy(Function(c) c.DisplayName)
+        Return collections.OrderBy(Function(c) Not c.DisplayName.Contains("StartTests")).ThenBy(Function(c) c.DisplayName.Contains("ExitTests")).ThenBy(Function(c) c.DisplayName)
     End Function
 End Class

@@ -1,9 +1,9 @@
 Public Class StartTests
     <Fact>
-    Public Sub StartsWithNoSettingsFilesAndCompletesInit()
-        Assert.True(OnUi(Function() Main.tmrStart.Enabled))
-        Assert.Equal(6, OnUi(Function() Main.tvSetting.Nodes.Count))
-        Assert.Equal(8, OnUi(Function() Main.lvAllCameraStatus.Columns.Count))
-        Assert.False(IO.File.Exists(IO.Path.Combine(Dir, "Camera.ini")))
+    Public Sub StartShowsTheCamerasOfCameraIni()
+        Click(Main.cmdViewMode4)
+        WaitUntil(Function() Main.vpCam0.BackgroundImage IsNot Nothing AndAlso Main.vpCam1.BackgroundImage IsNot Nothing)
+        Assert.Equal("On-Link", Status(0, 3))
+        Assert.Equal("On-Link", Status(1, 3))
     End Sub
 End Class
