@@ -30,11 +30,12 @@ Public Class ProfileTests
     Public Sub AProfileOfAnotherProgramOrADamagedOneIsRefusedAndTheCamerasStay()
         Dim a As StandIn.CameraServer = Camera()
         UseCameras("admin", a)
-        Dim other As String = IO.Path.Combine(Dir, "Other.ini"), damaged As String = IO.Path.Combine(Dir, "Damaged.ini")
+        Dim other As String = IO.Path.Combine(Dir, "Other.ini"), damaged As String = IO.Path.Combine(Dir, "Damaged.ini"), badDate As String = IO.Path.Combine(Dir, "BadDate.ini")
         IO.File.WriteAllText(other, "[General]" & vbCrLf & "Title=Other" & vbCrLf & "TotalCamera=1" & vbCrLf & "[Camera0]" & vbCrLf & "RemotePort=1" & vbCrLf)
         IO.File.WriteAllText(damaged, "[General]" & vbCrLf & "Title=ZenbeNix" & vbCrLf & "TotalCamera=four" & vbCrLf)
+        IO.File.WriteAllText(badDate, "[General]" & vbCrLf & "Title=ZenbeNix" & vbCrLf & "TotalCamera=1" & vbCrLf & "[Camera0]" & vbCrLf & "TotalDatesSch=1" & vbCrLf & "DatesSchStart0=someday" & vbCrLf & "DatesSchStop0=someday" & vbCrLf)
         Page("Camera List")
-        For Each refused As String() In {({other, "Invalid profile."}), ({damaged, "Failed to read profile."})}
+        For Each refused As String() In {({other, "Invalid profile."}), ({damaged, "Failed to read profile."}), ({badDate, "Failed to read profile."})}
             Dim load As IAsyncResult = ClickLater(Main.btnLoad)
             AnswerFile(refused(0))
             Assert.Equal(refused(1), Answer("OK"))

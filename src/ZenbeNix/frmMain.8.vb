@@ -367,7 +367,7 @@ errHandle:
                         Else
                             iDatesSch = vRet
                         End If
-                        For ii = 0 To m_iTotalDatesSch(i) - 1
+                        For ii = 0 To iDatesSch - 1
                             ' Start and stop values only have to convert to Date. They are read
                             ' from entries like DatesSchStart0 and DatesSchStop0. Text that is not
                             ' a date ends the check with result 1.
