@@ -95,8 +95,8 @@ Public Class AddCameraTests
         Done(add)
 
         add = AddTyped(dialog, c.Port)
-        WaitUntil(Function() Application.OpenForms.OfType(Of frmLogin)().Any(Function(f) f.Visible))
-        OnUi(Sub() Application.OpenForms.OfType(Of frmLogin)().First(Function(f) f.Visible).btnCancel.PerformClick())
+        Dim login As frmLogin = CType(WaitForForm(Function(f) TypeOf f Is frmLogin), frmLogin)
+        OnUi(Sub() login.btnCancel.PerformClick())
         Done(add)
 
         add = AddTyped(dialog, gone.Port)
@@ -168,8 +168,7 @@ Public Class AddCameraTests
         Click(Main.cmdRecord)
         Threading.Thread.Sleep(3000)
         Click(Main.cmdRecord)
-        Dim folder As String = IO.Path.Combine(Dir, "127.0.0.1_" & a.Port, "NormalRecordingFile")
-        Dim file As String = IO.Directory.GetFiles(folder, "*.avi").OrderBy(Function(f) IO.File.GetLastWriteTime(f)).Last()
+        Dim file As String = Files(a, "NormalRecordingFile", "*.avi").OrderBy(Function(f) IO.File.GetLastWriteTime(f)).Last()
 
         Dim play As IAsyncResult = ClickLater(Main.cmdPlay)
         AnswerFile(file)

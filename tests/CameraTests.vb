@@ -1,13 +1,4 @@
 Public Class CameraTests
-    Private Shared Function Folder(ByVal cam As StandIn.CameraServer, ByVal kind As String) As String
-        Return IO.Path.Combine(Dir, "127.0.0.1_" & cam.Port, kind)
-    End Function
-
-    Private Shared Function Files(ByVal cam As StandIn.CameraServer, ByVal kind As String, ByVal pattern As String) As String()
-        Dim path As String = Folder(cam, kind)
-        Return If(IO.Directory.Exists(path), IO.Directory.GetFiles(path, pattern), New String() {})
-    End Function
-
     ''' <summary>Raises a camera event the way the control does, for events no user action makes quickly.</summary>
     Private Shared Sub CameraEvent(ByVal slot As Integer, ByVal param1 As Integer, ByVal param2 As Integer)
         Dim handler As MethodInfo = GetType(frmMain).GetMethod("Cam" & slot & "_CameraEvent", BindingFlags.NonPublic Or BindingFlags.Instance)

@@ -89,7 +89,7 @@ Public Module Program
         Assert.True(OnUi(condition), "condition not met in " & seconds & " s")
     End Sub
 
-    Private Function WaitForForm(ByVal match As Func(Of Form, Boolean)) As Form
+    Public Function WaitForForm(ByVal match As Func(Of Form, Boolean)) As Form
         Dim found As Form = Nothing
         WaitUntil(Function()
                       found = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso match(f))
@@ -132,9 +132,19 @@ Public Module Program
     ''' <summary>A stand-in camera on a free loopback port, with no recordings left from an earlier one.</summary>
     Public Function Camera() As StandIn.CameraServer
         Dim cam As StandIn.CameraServer = StandIn.CameraServer.Start(0)
-        Dim recordings As String = IO.Path.Combine(Dir, "127.0.0.1_" & cam.Port)
-        If IO.Directory.Exists(recordings) Then IO.Directory.Delete(recordings, True)
+        If IO.Directory.Exists(CameraFolder(cam)) Then IO.Directory.Delete(CameraFolder(cam), True)
         Return cam
+    End Function
+
+    ''' <summary>The folder of this camera's recordings and snapshots.</summary>
+    Public Function CameraFolder(ByVal cam As StandIn.CameraServer) As String
+        Return IO.Path.Combine(Dir, "127.0.0.1_" & cam.Port)
+    End Function
+
+    ''' <summary>The files of one kind (NormalRecordingFile, SnapshotFile, ...) that the camera has, none when its folder is missing.</summary>
+    Public Function Files(ByVal cam As StandIn.CameraServer, ByVal kind As String, ByVal pattern As String) As String()
+        Dim path As String = IO.Path.Combine(CameraFolder(cam), kind)
+        Return If(IO.Directory.Exists(path), IO.Directory.GetFiles(path, pattern), New String() {})
     End Function
 
     ''' <summary>

@@ -24,7 +24,7 @@ Public Class ScheduleTests
         Click(Main.btnApplySchedule)
         LeaveSettings()
         WaitUntil(Function() CamInfo(0).IsScheduleRecord AndAlso Main.lvAllCameraStatus.Items(0).SubItems(4).Text = "REC", 5)
-        Assert.NotEmpty(Clips(a))
+        Assert.NotEmpty(Files(a, "NormalRecordingFile", "*.avi"))
 
         ' The range is over once its stop time has passed.
         OnUi(Sub() m_dStopDate(ScheduleInfo(0).Index) = Now.AddMinutes(-1))
@@ -71,7 +71,7 @@ Public Class ScheduleTests
         Click(Main.btnApplySchedule)
         LeaveSettings()
         WaitUntil(Function() CamInfo(0).IsScheduleRecord AndAlso Main.lvAllCameraStatus.Items(0).SubItems(4).Text = "REC", 5)
-        Assert.NotEmpty(Clips(a))
+        Assert.NotEmpty(Files(a, "NormalRecordingFile", "*.avi"))
 
         ' The half hour is over: it was the one before now (yesterday's last one just after
         ' midnight), and the current one is not ticked.
@@ -120,7 +120,7 @@ Public Class ScheduleTests
             Assert.False(OnUi(Function() CamInfo(1).IsScheduleRecord))
             Assert.Equal("Disk full", Status(1, 4))
             Assert.Equal("", Status(0, 4))
-            Assert.Empty(Clips(b))
+            Assert.Empty(Files(b, "NormalRecordingFile", "*.avi"))
         Finally
             OnUi(Sub() m_iTotalDatesSch(1) = 0)
             If OnUi(Function() CamInfo(1).IsScheduleRecord) Then
@@ -190,7 +190,7 @@ Public Class ScheduleTests
         Dim old As New List(Of String)
         For i As Integer = 1 To 3
             If i > 1 Then Threading.Thread.Sleep(1100)
-            old.Add(Sparse(Normal(a), "old" & i & ".avi", 300))
+            old.Add(Sparse(IO.Path.Combine(CameraFolder(a), "NormalRecordingFile"), "old" & i & ".avi", 300))
         Next
         Try
             Click(Main.cmdRecord)
@@ -244,7 +244,7 @@ Public Class ScheduleTests
             Click(Main.cmdRecord)
             Assert.True(OnUi(Function() CamInfo(1).IsRecord AndAlso Not CamInfo(2).IsRecord))
             Assert.Equal("REC", Status(0, 4))
-            WaitUntil(Function() Clips(cams(1)).Length > 0)
+            WaitUntil(Function() Files(cams(1), "NormalRecordingFile", "*.avi").Length > 0)
             Click(Main.cmdRecord)
             Assert.False(OnUi(Function() CamInfo(1).IsRecord))
             Assert.Equal("", Status(0, 4))
@@ -279,19 +279,6 @@ Public Class ScheduleTests
         Return Now.Hour * 2 + Now.Minute \ 30
     End Function
 
-    Private Shared Function CameraFolder(ByVal cam As StandIn.CameraServer) As String
-        Return IO.Path.Combine(OnUi(Function() SysInfo.RecordPath), "127.0.0.1_" & cam.Port)
-    End Function
-
-    Private Shared Function Normal(ByVal cam As StandIn.CameraServer) As String
-        Return IO.Path.Combine(CameraFolder(cam), "NormalRecordingFile")
-    End Function
-
-    Private Shared Function Clips(ByVal cam As StandIn.CameraServer) As String()
-        If Not IO.Directory.Exists(Normal(cam)) Then Return {}
-        Return IO.Directory.GetFiles(Normal(cam), "*.avi")
-    End Function
-
     ''' <summary>A sparse file of that many MB (it takes no disk space).</summary>
     Private Shared Function Sparse(ByVal folder As String, ByVal name As String, ByVal mb As Long) As String
         IO.Directory.CreateDirectory(folder)
@@ -303,19 +290,13 @@ Public Class ScheduleTests
     End Function
 
     Private Shared Function DateDialog() As frmAddDateSchedule
-        Dim dlg As frmAddDateSchedule = Nothing
-        WaitUntil(Function()
-                      dlg = Application.OpenForms.OfType(Of frmAddDateSchedule)().FirstOrDefault(Function(f) f.Visible)
-                      Return dlg IsNot Nothing
-                  End Function)
-        Return dlg
+        Return CType(WaitForForm(Function(f) TypeOf f Is frmAddDateSchedule), frmAddDateSchedule)
     End Function
 
     ''' <summary>Walks the folder dialog's tree down to the path and presses OK.</summary>
     Private Shared Sub AnswerFolder(ByVal path As String)
-        WaitUntil(Function() Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible AndAlso f.Text = "Browse For Folder"))
+        Dim dialog As Form = WaitForForm(Function(f) f.Text = "Browse For Folder")
         OnUi(Sub()
-                 Dim dialog As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Text = "Browse For Folder")
                  Dim tree As TreeView = dialog.Controls.OfType(Of TreeView)().First()
                  Dim node As TreeNode = tree.Nodes(0).Nodes(0) ' My Computer › the file system
                  For Each part As String In path.Split("/"c).Where(Function(p) p <> "")
