@@ -78,11 +78,11 @@ Partial Public Class frmMain
                         SysInfo.LastActiveCam = SysInfo.ActiveCam
 
                         iActiveTmp = CamInfo(SysInfo.ActiveCam).Index
-                        iTmp = SysInfo.ActiveCam
+                        iTmp = iActiveTmp
                         If iTmp < 9 Then
-                            SysInfo.ActiveCam = 9
+                            iActiveTmp = 9
                         ElseIf iTmp < 16 Then
-                            SysInfo.ActiveCam = 0
+                            iActiveTmp = 0
                         End If
 
                         SysInfo.ActiveCam = m_iCamNo(iActiveTmp)
@@ -501,7 +501,7 @@ Partial Public Class frmMain
         SysInfo.ScanIndex += 1
         ' ScanIndex cycles through 0 .. CamCount-1. With 4 cameras it runs 0, 1, 2, 3, 0.
         If SysInfo.ScanIndex >= SysInfo.CamCount Then SysInfo.ScanIndex = 0
-        SysInfo.ActiveCam = SysInfo.ScanIndex
+        SysInfo.ActiveCam = m_iCamNo(SysInfo.ScanIndex)
 
         If SysInfo.FullScreenMode = True Then
             ' The full-screen path shows the camera without touching the list. The normal path
@@ -510,7 +510,7 @@ Partial Public Class frmMain
         Else
             Call ViewMode0(m_iCamNo(SysInfo.ScanIndex))
 
-            lvAllCameraStatus.Items(SysInfo.ActiveCam).Selected = True
+            lvAllCameraStatus.Items(SysInfo.ScanIndex).Selected = True
         End If
 
     End Sub
