@@ -29,7 +29,6 @@ Partial Public Class frmMain
         Dim dSaveTime As Date
         Dim dToDay As Date
         Dim sMinute As String
-        Dim sSaveCommand As String
         Dim dSaveCommand As Date
         Dim iDayOfWeek As Integer
         Dim iTimeOfDay As Integer
@@ -62,15 +61,14 @@ Partial Public Class frmMain
                                 'check space enough or not
                                 bIsDelete = CheckOneCameraRecordSpace(m_iCamNo(j))
                                 If bIsDelete = True Then
-                                    CamStartRecord(m_iCamNo(j), 1, 0, 0)
                                     cmdRecord.Image = My.Resources._002_d
                                 Else
-                                    PutStatusText(CamInfo(SysInfo.ActiveCam).Index, "Record", "DiskFull")
+                                    PutStatusText(CamInfo(m_iCamNo(j)).Index, "Record", "DiskFull")
                                 End If
                                 '---save schedule type and index
                                 ScheduleInfo(m_iCamNo(j)).Type = 0
                                 ScheduleInfo(m_iCamNo(j)).Index = iSearchIndex
-                                CamStartRecord(m_iCamNo(j), 1, 0, 0)
+                                If bIsDelete = True Then CamStartRecord(m_iCamNo(j), 1, 0, 0)
                                 bFoundSch = True
                                 ' The first range that covers the current time wins, and its
                                 ' position is kept in ScheduleInfo so the stop check reads the
@@ -145,10 +143,9 @@ Partial Public Class frmMain
                             Else
                                 sMinute = "00"
                             End If
-                            ' The date is written month/day/year and read back by CDate using the
-                            ' current culture.
-                            sSaveCommand = dSaveTime.Month.ToString & "/" & dSaveTime.Day.ToString & "/" & dSaveTime.Year.ToString & " " & sSaveTime & ":" + sMinute + ":00"
-                            dSaveCommand = CDate(sSaveCommand)
+                            ' The stop time is built from the date's parts, so the current culture
+                            ' does not matter.
+                            dSaveCommand = New Date(dSaveTime.Year, dSaveTime.Month, dSaveTime.Day, CInt(sSaveTime), CInt(sMinute), 0)
                             ' Stop time is the slot start plus 30 minutes, so each checked
                             ' half-hour is stopped separately and restarted on the next tick if
                             ' the following slot is also checked.
@@ -159,6 +156,7 @@ Partial Public Class frmMain
                             End If
                         Else
                             bFoundSch = True
+                            CamStopRecord(m_iCamNo(j), 1, 0, 0)
                         End If
                     End If
                 End If
@@ -446,8 +444,8 @@ Partial Public Class frmMain
                     Return 2
                 End If
             Else
-                ' An empty or missing ID ends the read with -1 before any setting is applied.
-                Exit Function
+                ' An empty or missing ID ends the read with 2 before any setting is applied.
+                Return 2
             End If
 
             '************************************************************************************
