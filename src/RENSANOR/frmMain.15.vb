@@ -10,8 +10,8 @@ Partial Public Class frmMain
 
         Dim setting As String
         Dim lResult As Integer
-        ' Both the normal path and the error handler return -1, so the return value is the same
-        ' whether or not the write succeeded.
+        ' The normal path returns -1 and the error handler returns 0, so a failed write can be
+        ' told apart from a successful one.
         lResult = -1
 
         setting = "[General]" & vbCrLf
@@ -48,7 +48,7 @@ Partial Public Class frmMain
         Return lResult
 
 err:
-        Return lResult
+        Return 0
     End Function
 
     Private Function ReadCameraSettingFile() As Integer
@@ -76,18 +76,18 @@ err:
 
             ' Read Common Setting
             strValue = PetchString(strFile, "General", "ID", 1)
-            ' An empty or missing ID returns -1. An ID other than "Camera Setting" is shown to the
+            ' An empty or missing ID returns 2. An ID other than "Camera Setting" is shown to the
             ' user and returns 2.
             If strValue <> "" Then
                 If Trim(strValue) <> "Camera Setting" Then
                     MsgBox(Trim(strValue))
                     ' Return codes: 1 means the profile file does not exist, 2 means the ID does
-                    ' not match, -1 means the ID is missing or the read finished, and 0 means a
+                    ' not match or is missing, -1 means the read finished, and 0 means a
                     ' runtime error.
                     Return 2
                 End If
             Else
-                Return lResult
+                Return 2
             End If
 
             ' Read Total camera set in the file
