@@ -36,6 +36,7 @@ Partial Public Class frmMain
                     Exit Function
                 End If
             Else
+                TestCameraSettingFile = 2
                 Exit Function
             End If
 
@@ -346,7 +347,7 @@ ErrHandler:
         Exit Function
 
 ErrHandler:
-        WriteCameraSettingFile = -1
+        WriteCameraSettingFile = 0
     End Function
 End Class
 End Namespace
