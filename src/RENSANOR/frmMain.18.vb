@@ -95,7 +95,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        ' Cam is reached through the mapped ID = m_iCamNo(CamID), while CamInfo and both list
+        ' Cam and CamInfo are reached through the mapped ID = m_iCamNo(CamID), while both list
         ' views are indexed by the row position CamID itself. m_iCamNo needs at least l1 entries,
         ' and lvAllCameraStatus needs at least as many rows as lvCamList, or the Item lookup
         ' throws.
@@ -125,20 +125,20 @@ Partial Public Class frmMain
                     ' after the "=". For "ServerName=Lobby", IndexOf gives 10 and Mid(s, 12)
                     ' returns "Lobby". A line with no "=" gives -1, and Mid(s, 1) returns the
                     ' whole line.
-                    CamInfo(CamID).Name = Mid(strInput(sIndex), eIndex + 2)
-                    lvCamList.Items.Item(CamID).SubItems(1).Text = CamInfo(CamID).Name
-                    lvAllCameraStatus.Items.Item(CamID).SubItems(1).Text = CamInfo(CamID).Name
+                    CamInfo(ID).Name = Mid(strInput(sIndex), eIndex + 2)
+                    lvCamList.Items.Item(CamID).SubItems(1).Text = CamInfo(ID).Name
+                    lvAllCameraStatus.Items.Item(CamID).SubItems(1).Text = CamInfo(ID).Name
                 End If
 
                 If strBuffer.Contains("SERVERLOCATION") = True Then
                     eIndex = strInput(sIndex).IndexOf("=")
-                    CamInfo(CamID).Location = Mid(strInput(sIndex), eIndex + 2)
-                    lvAllCameraStatus.Items.Item(CamID).SubItems(2).Text = CamInfo(CamID).Location
+                    CamInfo(ID).Location = Mid(strInput(sIndex), eIndex + 2)
+                    lvAllCameraStatus.Items.Item(CamID).SubItems(2).Text = CamInfo(ID).Location
                 End If
 
                 If strBuffer.Contains("MACADDRESS") = True Then
                     eIndex = strInput(sIndex).IndexOf("=")
-                    CamInfo(CamID).MacAddress = Mid(strInput(sIndex), eIndex + 2)
+                    CamInfo(ID).MacAddress = Mid(strInput(sIndex), eIndex + 2)
                 End If
 
             Next sIndex
