@@ -21,6 +21,7 @@ Partial Public Class frmMain
         ' While LockMode is True the close is cancelled, so the form stays open.
         If SysInfo.LockMode = True Then
             e.Cancel = True
+            Exit Sub
         End If
 
 
