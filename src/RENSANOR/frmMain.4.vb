@@ -336,7 +336,7 @@ Partial Public Class frmMain
 				sListText = "0" & Trim(Str(i)) & ":" & "00" & "-" & "0" & Trim(Str(i)) & ":" & "30"
 				lvDaysSchedule.Items.Add((sListText))
 				
-				sListText = "0" & Trim(Str(i)) & ":" & "30" & "-" & "0" & Trim(Str(i + 1)) & ":" & "00"
+				sListText = "0" & Trim(Str(i)) & ":" & "30" & "-" & (i + 1).ToString("00") & ":" & "00"
 				lvDaysSchedule.Items.Add((sListText))
 			Else
 				sListText = Trim(Str(i)) & ":" & "00" & "-" & Trim(Str(i)) & ":" & "30"
@@ -761,6 +761,7 @@ Partial Public Class frmMain
 					
 				End If
 				
+			Else
 				Cam(lCamIndex).FocusCamera = False
 				
 			End If
