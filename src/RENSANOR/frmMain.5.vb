@@ -21,7 +21,7 @@ Partial Public Class frmMain
                 cmdRecord.Image = My.Resources._002_a
             End If
 
-            If CamInfo(SysInfo.ActiveCam).Audio Then
+            If CamInfo(iCam).Audio Then
                 If CamInfo(iCam).SupportListen Then
                     If CamInfo(iCam).IsListen Then
                         cmdAudio.Image = My.Resources._004_b
@@ -595,11 +595,11 @@ L0:
 
             ' Setting SelectedIndex raises SelectedIndexChanged on the combo box.
             cboCameraAudio.SelectedIndex = 0
-            If Cam(0).AudioDevice Then
-                If CamInfo(0).SupportListen Then
+            If Cam(CInt(m_iCamNo(0))).AudioDevice Then
+                If CamInfo(CInt(m_iCamNo(0))).SupportListen Then
                     chkCameraAudio.Enabled = True
                     btnApplyCameraAudio.Enabled = True
-                    If CamInfo(0).Audio Then
+                    If CamInfo(CInt(m_iCamNo(0))).Audio Then
                         chkCameraAudio.Checked = True
                     Else
                         chkCameraAudio.Checked = False
@@ -648,7 +648,7 @@ L0:
 
         palCameraList.Visible = False
         palRecord.Visible = False
-        palAbout.Visible = True
+        palAbout.Visible = False
         palTools.Visible = False
         palOther.Visible = False
         palProxy.Visible = False
@@ -674,7 +674,7 @@ L0:
 
         palCameraList.Visible = False
         palRecord.Visible = False
-        palAbout.Visible = True
+        palAbout.Visible = False
         palTools.Visible = False
         palOther.Visible = True
         palProxy.Visible = False
