@@ -246,7 +246,7 @@ Partial Public Class frmMain
         '隐藏不必要的元素
         palCameraList.Visible = False
         palRecord.Visible = False
-        palAbout.Visible = True
+        palAbout.Visible = False
         palTools.Visible = False
         palOther.Visible = False
         palProxy.Visible = False
