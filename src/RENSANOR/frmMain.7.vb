@@ -81,16 +81,16 @@ Partial Class frmMain
                         CamStartRecord(CInt(m_iCamNo(iSelect)), 0, 0, 0)
 
                         ' Only the active camera's state is mirrored on cmdRecord.
-                        If iSelect = SysInfo.ActiveCam Then
+                        If CInt(m_iCamNo(iSelect)) = SysInfo.ActiveCam Then
                             cmdRecord.Image = My.Resources._002_b
                         End If
                     Else
                         PutStatusText(iSelect, "Record", "DiskFull")
                     End If
                 Else
-                    CamStopRecord(iSelect, 0, 0, 0)
+                    CamStopRecord(CInt(m_iCamNo(iSelect)), 0, 0, 0)
 
-                    If iSelect = SysInfo.ActiveCam Then
+                    If CInt(m_iCamNo(iSelect)) = SysInfo.ActiveCam Then
                         cmdRecord.Image = My.Resources._002_a
                     End If
                 End If
@@ -198,7 +198,11 @@ Partial Class frmMain
                     End If
 
                     ' Set whether or not the login succeeded.
-                    cmdLock.Image = My.Resources.a_7
+                    If SysInfo.LockMode = True Then
+                        cmdLock.Image = My.Resources.b_7
+                    Else
+                        cmdLock.Image = My.Resources.a_7
+                    End If
                 Else
                     SysInfo.LockMode = False
                     LockButton(True)
@@ -780,7 +784,7 @@ Partial Class frmMain
                             bRet = DoRecycle(SysInfo.ActiveCam)
 
                             If bRet Then
-                                CamStartRecord(CInt(m_iCamNo(SysInfo.ActiveCam)), 0, 0, 0)
+                                CamStartRecord(SysInfo.ActiveCam, 0, 0, 0)
                                 cmdRecord.Image = My.Resources._002_d
                             End If
                         Else
