@@ -2698,7 +2698,7 @@ Partial Class frmMain
         '
         'tmrMD8
         '
-        Me.tmrMD8.Interval = 1000
+        Me.tmrMD8.Interval = 10000
         '
         'tmrMD9
         '
