@@ -104,6 +104,12 @@ Public Class AddCameraTests
         Assert.Equal("Failed to connect camera !!", Answer("OK"))
         Done(add)
 
+        ' Pasted text passes the digits-only key filter.
+        OnUi(Sub() dialog.txtPort.Text = "80a")
+        add = ClickLater(dialog.btnAddCamera)
+        Assert.Equal("Invalid port value !!", Answer("OK"))
+        Done(add)
+
         Assert.Equal(2, OnUi(Function() Main.lvCamList.Items.Count))
         Assert.Equal(2, OnUi(Function() Main.lvAllCameraStatus.Items.Count))
         CloseAddDialog(dialog, pending)

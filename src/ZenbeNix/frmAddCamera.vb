@@ -288,9 +288,9 @@ Public Class frmAddCamera
 				
 			End If
 			
-			' KeyPress and MaxLength 5 allow at most 99999, so this bounds the port to 0..65535,
-			' which also keeps the CInt below in range.
-			If Val(Trim(txtPort.Text)) < 0 Or Val(Trim(txtPort.Text)) > 65535 Then
+			' Pasted text can hold non-digits, so it must be numeric; this then bounds the port to
+			' 0..65535, which also keeps the CInt below in range.
+			If Not IsNumeric(Trim(txtPort.Text)) OrElse Val(Trim(txtPort.Text)) < 0 Or Val(Trim(txtPort.Text)) > 65535 Then
 				
 				MsgBox("Invalid port value !!", MsgBoxStyle.Exclamation)
 				Exit Function
