@@ -15,16 +15,17 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Runs on every close request. The firewall entry added at the end of Init is removed here
-    ''' even when lock mode cancels the close.
+    ''' unless lock mode cancels the close.
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' While lock mode is on, the window cannot be closed. Setting e.Cancel keeps the form
         ' open.
         If SysInfo.LockMode = True Then
             e.Cancel = True
+        Else
+            'ระบบไม่อนุญาตแล้ว
+            SearchObj.DeleteFirewallAllowedProgram(Me.Handle)
         End If
-        'ระบบไม่อนุญาตแล้ว
-        SearchObj.DeleteFirewallAllowedProgram(Me.Handle)
 
     End Sub
 
