@@ -254,6 +254,13 @@ Public Class ScheduleTests
             Click(Main.cmdNext)
             Assert.Equal(2, OnUi(Function() SysInfo.ActiveCam))
             Assert.True(OnUi(Function() Main.lvAllCameraStatus.Items(1).Selected))
+
+            ' Scan: the active camera is the one shown, at the start and after a step.
+            Click(Main.cmdScan)
+            Assert.Equal(1, OnUi(Function() SysInfo.ActiveCam))
+            WaitUntil(Function() SysInfo.ScanIndex = 1)
+            Assert.Equal(2, OnUi(Function() SysInfo.ActiveCam))
+            Click(Main.cmdViewMode1)
         Finally
             OnUi(Sub() m_iTotalDatesSch(1) = 0)
             Drop(cams)

@@ -552,13 +552,13 @@ Partial Class frmMain
                     ' Scanning always starts from the first entry of m_iCamNo, shown singly by
                     ' ViewMode0. The timer is enabled only after that first camera is shown.
                     SysInfo.ScanIndex = 0
-                    SysInfo.ActiveCam = 0
+                    SysInfo.ActiveCam = m_iCamNo(SysInfo.ScanIndex)
                     ViewMode0(CInt(m_iCamNo(SysInfo.ScanIndex)))
                     tmrScan.Enabled = True
 
-                    PutActiveBorder(0)
+                    PutActiveBorder(SysInfo.ActiveCam)
                     ' Requires the status list to have an item at index 0.
-                    lvAllCameraStatus.Items(SysInfo.ActiveCam).Selected = True
+                    lvAllCameraStatus.Items(SysInfo.ScanIndex).Selected = True
 
                     cmdScan.Image = My.Resources.d_34
 

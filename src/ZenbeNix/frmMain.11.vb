@@ -150,14 +150,14 @@ Partial Public Class frmMain
         ' 1 and so on.
         SysInfo.ScanIndex = SysInfo.ScanIndex + 1
         If SysInfo.ScanIndex >= SysInfo.CamCount Then SysInfo.ScanIndex = 0
-        SysInfo.ActiveCam = SysInfo.ScanIndex
+        SysInfo.ActiveCam = m_iCamNo(SysInfo.ScanIndex)
         ' In full-screen mode the camera is drawn on frmFullScreen and the list selection is left
         ' alone.
         If SysInfo.FullScreenMode = True Then
             frmFullScreen.ViewMode0(m_iCamNo(SysInfo.ScanIndex))
         Else
             ViewMode0(m_iCamNo(SysInfo.ScanIndex))
-            lvAllCameraStatus.Items(SysInfo.ActiveCam).Selected = True
+            lvAllCameraStatus.Items(SysInfo.ScanIndex).Selected = True
         End If
     End Sub
 

@@ -251,19 +251,19 @@ Partial Public Class frmMain
         SysInfo.ViewMode = 4
         'Set the camera index
         SysInfo.ScanIndex = 0
-        'Set the active cam to cam0
-        SysInfo.ActiveCam = 0
+        'Set the active cam to the first camera in the scanner
+        SysInfo.ActiveCam = m_iCamNo(SysInfo.ScanIndex)
         'View Camera 0, the first camera in the scanner
         ViewMode0(CInt(m_iCamNo(SysInfo.ScanIndex)))
         'Scan all camera
         tmrScan.Enabled = True
         ' The timer is enabled only after position 0 is on screen, so the first tick moves on from
         ' the camera already shown.
-        PutActiveBorder(0)
+        PutActiveBorder(SysInfo.ActiveCam)
 
-        ' Item 0 must exist in lvAllCameraStatus. ActiveCam was just set to 0, so the list
-        ' selection follows the active camera.
-        lvAllCameraStatus.Items(SysInfo.ActiveCam).Selected = True
+        ' Item 0 must exist in lvAllCameraStatus. The row of scan position 0 is selected, so the
+        ' list selection follows the active camera.
+        lvAllCameraStatus.Items(SysInfo.ScanIndex).Selected = True
     End Sub
     Private Sub cmdScan_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdScan.EnabledChanged
     End Sub
