@@ -25,7 +25,6 @@ Partial Public Class frmMain
 
         Dim sHour As String
         Dim sMin As String
-        Dim sDSchTime As String
         Dim iHour As Integer
         Dim iMin As Integer
         Dim iDaysOfWeek As Integer
@@ -123,10 +122,9 @@ Partial Public Class frmMain
                         Else
                             sMin = "00"
                         End If
-                        ' The slot start is rebuilt on today's date, so the stop time is always
-                        ' the end of today's matching half-hour.
-                        sDSchTime = dNowTime.Month.ToString & "/" & dNowTime.Day.ToString & "/" & dNowTime.Year.ToString & " " & sHour & ":" & sMin & ":00"
-                        dTimeFrom = CDate(sDSchTime)
+                        ' The slot start is rebuilt on today's date from its parts, whatever the
+                        ' culture, so the stop time is always the end of today's matching half-hour.
+                        dTimeFrom = New Date(dNowTime.Year, dNowTime.Month, dNowTime.Day, CInt(sHour), CInt(sMin), 0)
                         dTimeTo = DateAdd(DateInterval.Minute, 30, dTimeFrom)
                         If Now >= dTimeTo Then
                             CamStopRecord(m_iCamNo(iCam), 1, 0, 0)
