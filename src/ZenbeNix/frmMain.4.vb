@@ -742,7 +742,7 @@ Partial Public Class frmMain
         palCameraList.Visible = False
 
         palRecord.Visible = False
-        palAbout.Visible = True
+        palAbout.Visible = False
         palTools.Visible = False
         palOther.Visible = False
         palProxy.Visible = False
@@ -776,7 +776,7 @@ Partial Public Class frmMain
         palCameraList.Visible = False
 
         palRecord.Visible = False
-        palAbout.Visible = True
+        palAbout.Visible = False
         palTools.Visible = False
         palOther.Visible = True
         palProxy.Visible = False

@@ -187,7 +187,7 @@ Partial Public Class frmMain
     Private Sub PageOfAccount()
         palCameraList.Visible = False
         palRecord.Visible = False
-        palAbout.Visible = True
+        palAbout.Visible = False
         palTools.Visible = False
         palOther.Visible = False
         palProxy.Visible = False
