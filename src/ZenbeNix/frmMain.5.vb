@@ -717,8 +717,12 @@ Partial Public Class frmMain
                         SysInfo.LockMode = False
                         LockButton(True)
                     End If
-                    ' The unlocked-button image is set whether or not the login succeeded.
-                    cmdLock.Image = My.Resources.a_7
+                    ' The button shows the locked image while the login has failed.
+                    If SysInfo.LockMode Then
+                        cmdLock.Image = My.Resources.b_7
+                    Else
+                        cmdLock.Image = My.Resources.a_7
+                    End If
                 Else
                     SysInfo.LockMode = False
                     LockButton(True)
