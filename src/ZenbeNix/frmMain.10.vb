@@ -237,8 +237,8 @@ Partial Public Class frmMain
                         ' Each camera owns a block of five date entries starting at 5 * camera
                         ' number. Camera 3's second row goes to 16, so the list must hold at most
                         ' five rows.
-                        m_dStartDate(I + (5 * m_iCamNo(CurCamNo))) = StartDate
-                        m_dStopDate(I + (5 * m_iCamNo(CurCamNo))) = StopDate
+                        m_dStartDate(I + (MAX_NUMBER_OF_DATES * m_iCamNo(CurCamNo))) = StartDate
+                        m_dStopDate(I + (MAX_NUMBER_OF_DATES * m_iCamNo(CurCamNo))) = StopDate
 
                     Next
                 End If
@@ -247,7 +247,7 @@ Partial Public Class frmMain
                     ' Weekday slots are stored flat as camera * 336 + tab * 48 + row, with 48 rows
                     ' per weekday and 7 weekdays. For example, camera 2, tab 3, row 10 lands at
                     ' 672 + 144 + 10 = 826.
-                    m_bDaysSch(m_iCamNo(CurCamNo) * 48 * 7 + tabDaysSchedule.SelectedIndex * 48 + I) = lvDaysSchedule.Items(I).Checked
+                    m_bDaysSch(m_iCamNo(CurCamNo) * MAX_NUMBER_OF_DAYS * 7 + tabDaysSchedule.SelectedIndex * MAX_NUMBER_OF_DAYS + I) = lvDaysSchedule.Items(I).Checked
                 Next
             End If
             tmrSchedule.Enabled = True
@@ -273,8 +273,8 @@ Partial Public Class frmMain
             If m_iTotalDatesSch(m_iCamNo(cIndex)) > 0 Then
                 For I = 0 To m_iTotalDatesSch(m_iCamNo(cIndex)) - 1
                     lvDatesSchedule.Items.Add(Trim(I + 1))
-                    lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStartDate(I + (5 * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
-                    lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStopDate(I + (5 * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
+                    lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStartDate(I + (MAX_NUMBER_OF_DATES * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
+                    lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStopDate(I + (MAX_NUMBER_OF_DATES * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
 
                 Next
             End If

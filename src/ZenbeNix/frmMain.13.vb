@@ -532,8 +532,8 @@ errHandler:
                         lvDatesSchedule.Items.Add(Trim(j + 1))
                         ' Up to five date ranges are stored per camera. For camera 2, row j = 1
                         ' reads index 1 + 5 * 2 = 11.
-                        lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStartDate(j + 5 * m_iCamNo(cboSchedule.SelectedIndex)).ToString)
-                        lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStopDate(j + 5 * m_iCamNo(cboSchedule.SelectedIndex)).ToString)
+                        lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStartDate(j + MAX_NUMBER_OF_DATES * m_iCamNo(cboSchedule.SelectedIndex)).ToString)
+                        lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStopDate(j + MAX_NUMBER_OF_DATES * m_iCamNo(cboSchedule.SelectedIndex)).ToString)
                     Next
 
                 End If

@@ -84,14 +84,14 @@ Partial Public Class frmMain
                 ' Each camera owns five date-schedule slots, from index 5*camera number to
                 ' 5*camera number+4, so camera 2, slot 1 reads index 11. The reads stay within the
                 ' camera's own block only while TotalDatesSch is at most 5.
-                xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "DatesSchStart" & Trim(ni), m_dStartDate(ni + 5 * m_iCamNo(nj)).ToString)
-                xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "DatesSchStop" & Trim(ni), m_dStopDate(ni + 5 * m_iCamNo(nj)).ToString)
+                xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "DatesSchStart" & Trim(ni), m_dStartDate(ni + MAX_NUMBER_OF_DATES * m_iCamNo(nj)).ToString)
+                xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "DatesSchStop" & Trim(ni), m_dStopDate(ni + MAX_NUMBER_OF_DATES * m_iCamNo(nj)).ToString)
             Next
 
-            For ni = 0 To 48 * 7 - 1
+            For ni = 0 To MAX_NUMBER_OF_DAYS * 7 - 1
                 ' Each camera owns 48*7 = 336 day-schedule flags, 48 per day for 7 days. Camera 1,
                 ' entry 0 reads index 336.
-                xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "DaysEnable" & Trim(ni), m_bDaysSch(ni + 48 * m_iCamNo(nj) * 7))
+                xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "DaysEnable" & Trim(ni), m_bDaysSch(ni + MAX_NUMBER_OF_DAYS * m_iCamNo(nj) * 7))
             Next
             xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "s1", CamInfo(nc).UserName)
             xIniFile.EntryCreateOrReplace("Camera" & Trim(Str(nj)), "s2", CamInfo(nc).Password)

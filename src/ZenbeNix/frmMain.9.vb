@@ -165,27 +165,27 @@ Partial Public Class frmMain
 				For i = 0 To m_iTotalDatesSch(iCam) - 1
 					v = IniFile.EntryGet(sCam, "DatesSchStart" & Trim(i.ToString))
 					If v Is Nothing Then
-						m_dStartDate(i + 5 * iCam) = Now
+						m_dStartDate(i + MAX_NUMBER_OF_DATES * iCam) = Now
 					Else
-						m_dStartDate(i + 5 * iCam) = v
+						m_dStartDate(i + MAX_NUMBER_OF_DATES * iCam) = v
 					End If
 					
 					v = IniFile.EntryGet(sCam, "DatesSchStop" & Trim(i.ToString))
 					If v Is Nothing Then
-						m_dStopDate(i + 5 * iCam) = Now
+						m_dStopDate(i + MAX_NUMBER_OF_DATES * iCam) = Now
 					Else
-						m_dStopDate(i + 5 * iCam) = v
+						m_dStopDate(i + MAX_NUMBER_OF_DATES * iCam) = v
 					End If
 				Next 
 				
 				
 				' Each camera owns 48 × 7 = 336 flags, so flag 0 of camera 1 sits at index 336.
-				For i = 0 To ((48 * 7) - 1)
+				For i = 0 To ((MAX_NUMBER_OF_DAYS * 7) - 1)
 					v = IniFile.EntryGet(sCam, "DaysEnable" & Trim(i.ToString))
 					If v Is Nothing Then
-						m_bDaysSch(i + (48 * iCam) * 7) = False
+						m_bDaysSch(i + (MAX_NUMBER_OF_DAYS * iCam) * 7) = False
 					Else
-						m_bDaysSch(i + (48 * iCam) * 7) = v
+						m_bDaysSch(i + (MAX_NUMBER_OF_DAYS * iCam) * 7) = v
 					End If
 				Next 
 				
@@ -272,13 +272,13 @@ L0:
 			Next iCam
 			
 			' 5 date slots for each of 16 cameras gives 80 entries.
-			For iCam = 0 To ((5 * 16) - 1)
+			For iCam = 0 To ((MAX_NUMBER_OF_DATES * MAX_NUMBER_OF_CAMERAS) - 1)
 				m_dStartDate(iCam) = Now
 				m_dStopDate(iCam) = Now
 			Next iCam
 			
 			' 336 flags for each of 16 cameras gives 5376 entries.
-			For iCam = 0 To (((48 * 7) * 16) - 1)
+			For iCam = 0 To (((MAX_NUMBER_OF_DAYS * 7) * MAX_NUMBER_OF_CAMERAS) - 1)
 				m_bDaysSch(iCam) = False
 			Next iCam
 			
