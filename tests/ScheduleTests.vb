@@ -1,5 +1,5 @@
-' Jobs 24-26: date-range and weekly schedule recording, recording configuration and recycling,
-' and the slot/position slips after a deletion.
+' Date-range and weekly schedule recording, recording configuration and recycling, and the
+' slot/position mix-ups after a deletion.
 Public Class ScheduleTests
     Private Const SchedulePage As String = "Schedule-Recording Configuration"
 
