@@ -83,9 +83,9 @@ Partial Public Class frmMain
                 My.Computer.FileSystem.CreateDirectory(CamPath2)
             End If
 
-            Cam(I).RecordPath = CamPath1
-            Cam(I).MotionRecordPath = CamPath2
-            Cam(I).RecFileSize = SysInfo.FileSize
+            Cam(m_iCamNo(I)).RecordPath = CamPath1
+            Cam(m_iCamNo(I)).MotionRecordPath = CamPath2
+            Cam(m_iCamNo(I)).RecFileSize = SysInfo.FileSize
 
             ' Only the first 16 cameras have a recycle checkbox. Cameras from index 16 on keep
             ' their current EnableRecycle value.
@@ -124,12 +124,12 @@ Partial Public Class frmMain
                     CamInfo(m_iCamNo(15)).EnableRecycle = chkRecycle16.Checked
             End Select
 
-            If CamInfo(I).IsAssign = True Then
-                If CamInfo(I).IsRecord = True Or CamInfo(I).IsScheduleRecord = True Then
-                    If CamInfo(I).EnableRecycle = True Then
-                        PutStatusText(CamInfo(I).Index, "Recycle", "On")
+            If CamInfo(m_iCamNo(I)).IsAssign = True Then
+                If CamInfo(m_iCamNo(I)).IsRecord = True Or CamInfo(m_iCamNo(I)).IsScheduleRecord = True Then
+                    If CamInfo(m_iCamNo(I)).EnableRecycle = True Then
+                        PutStatusText(I, "Recycle", "On")
                     Else
-                        PutStatusText(CamInfo(I).Index, "Recycle", "Off")
+                        PutStatusText(I, "Recycle", "Off")
                     End If
                 End If
             End If
