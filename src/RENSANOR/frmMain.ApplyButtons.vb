@@ -292,8 +292,8 @@ Partial Public Class frmMain
             nCamNo = cboSchedule.SelectedIndex
             If nCamNo > -1 Then
                 lvDatesSchedule.Items.Clear()
-                If m_iTotalDatesSch(nCamNo) > 0 Then
-                    For I = 0 To m_iTotalDatesSch(nCamNo) - 1
+                If m_iTotalDatesSch(m_iCamNo(nCamNo)) > 0 Then
+                    For I = 0 To m_iTotalDatesSch(m_iCamNo(nCamNo)) - 1
                         lvDatesSchedule.Items.Add(Trim(I + 1))
                         lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStartDate(I + (5 * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
                         lvDatesSchedule.Items(lvDatesSchedule.Items.Count - 1).SubItems.Add(m_dStopDate(I + (5 * m_iCamNo(cboSchedule.SelectedIndex))).ToString)
