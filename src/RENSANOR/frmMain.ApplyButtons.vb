@@ -229,8 +229,8 @@ Partial Public Class frmMain
         Dim I As Integer, J As Integer
         Dim sStartDate, sEndDate As Date
 
-        ' Only InvalidOperationException is caught. Any exception, caught or not, skips the lines
-        ' that re-enable tmrSchedule and restore the arrow cursor.
+        ' Any exception is caught, shown, and the Catch re-enables tmrSchedule and restores the
+        ' arrow cursor, as the end of the Try does.
         Try
             If cboSchedule.SelectedIndex > -1 Then
                 I = cboSchedule.SelectedIndex
@@ -252,8 +252,7 @@ Partial Public Class frmMain
                     If lvDatesSchedule.Items.Count > 0 Then
                         For J = 0 To lvDatesSchedule.Items.Count - 1
                             ' Cell text is converted to Date here. Text that does not parse as a
-                            ' date throws InvalidCastException, which the Catch below does not
-                            ' handle.
+                            ' date throws InvalidCastException, which the Catch below shows.
                             sStartDate = Trim(lvDatesSchedule.Items(J).SubItems(1).Text)
                             sEndDate = Trim(lvDatesSchedule.Items(J).SubItems(2).Text)
                             ' Each camera owns five consecutive date slots starting at 5 * camera
@@ -276,7 +275,9 @@ Partial Public Class frmMain
                 Me.Cursor = Cursors.Arrow
             End If
 
-        Catch ex As InvalidOperationException
+        Catch ex As Exception
+            tmrSchedule.Enabled = True
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message)
         End Try
 
