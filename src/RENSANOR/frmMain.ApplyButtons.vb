@@ -194,10 +194,14 @@ Partial Public Class frmMain
 
     Private Sub btnApplyProxy_Click(sender As System.Object, e As System.EventArgs)
         If chkEnableProxy.Checked = True Then
+            ' An empty or non-numeric port is refused before anything is stored, since CLng would
+            ' throw on it.
+            If Not IsNumeric(Trim(txtProxyPort.Text)) Then
+                MsgBox("Invalid port value !!", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
             SysInfo.EnableProxyServer = True
             SysInfo.ProxyServerHost = Trim(txtProxyServer.Text)
-            ' CLng throws on an empty or non-numeric port. By then EnableProxyServer and the host
-            ' are already set in SysInfo, and the settings file is not written.
             SysInfo.ProxyServerPort = CLng(Trim(txtProxyPort.Text))
             SysInfo.BypassLocalIP = chkBypassProxy.Checked
         Else
