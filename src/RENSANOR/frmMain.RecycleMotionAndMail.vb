@@ -478,10 +478,10 @@ GotErr:
                         lvAllCameraStatus.Items.Item(iNo).SubItems(7).Text = m_sStatusString(8)
                     End If
                     If sStatus = "High" Then
-                        lvAllCameraStatus.Items.Item(iNo).SubItems(7).Text = m_sStatusString(8)
+                        lvAllCameraStatus.Items.Item(iNo).SubItems(7).Text = m_sStatusString(9)
                     End If
                     If sStatus = "Low" Then
-                        lvAllCameraStatus.Items.Item(iNo).SubItems(7).Text = m_sStatusString(8)
+                        lvAllCameraStatus.Items.Item(iNo).SubItems(7).Text = m_sStatusString(10)
                     End If
                 End If
         End Select
