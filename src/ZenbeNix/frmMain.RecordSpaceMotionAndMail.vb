@@ -538,7 +538,7 @@ errHandler:
 
                 End If
             End If
-        Else
+        ElseIf iType > -1 Then
             For j = 0 To 47
                 tabDaysSchedule.SelectedIndex = 0
                 ' Each camera owns 336 entries, seven blocks of 48. Only the first block is
