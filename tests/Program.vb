@@ -38,6 +38,7 @@ Public Module Program
             Threading.Thread.Sleep(100)
             m_Main = Application.OpenForms.OfType(Of frmMain)().FirstOrDefault()
         End While
+        If m_Main Is Nothing Then Throw New TimeoutException("ZenbeNix did not start in 30 s")
         ' Invoke can run while Load is still creating windows: wait for Init's last step.
         WaitUntil(Function() m_Main.Visible AndAlso m_Main.tmrStart.Enabled, 30)
     End Sub
@@ -50,11 +51,15 @@ Public Module Program
     End Function
 
     Public Function OnUi(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Main.Invoke(f), T)
+        If Not Main.InvokeRequired Then Return f()
+        Return CType(Done(Main.BeginInvoke(f)), T)
     End Function
 
     Public Sub OnUi(ByVal a As Action)
-        Main.Invoke(a)
+        OnUi(Function()
+                 a()
+                 Return True
+             End Function)
     End Sub
 
     ''' <summary>Starts a step that opens a modal dialog; Done waits for it.</summary>
@@ -62,9 +67,11 @@ Public Module Program
         Return Main.BeginInvoke(a)
     End Function
 
-    Public Sub Done(ByVal pending As IAsyncResult)
-        Main.EndInvoke(pending)
-    End Sub
+    ''' <summary>Waits for a step on the UI thread; fails the test when it hangs.</summary>
+    Public Function Done(ByVal pending As IAsyncResult) As Object
+        If Not pending.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("the program did not finish a step in 60 s")
+        Return Main.EndInvoke(pending)
+    End Function
 
     ''' <summary>Clicks a control as the mouse does (its Click event), on the UI thread.</summary>
     Public Sub Click(ByVal c As Control)

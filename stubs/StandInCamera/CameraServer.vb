@@ -10,6 +10,9 @@ Imports System.Threading
 Namespace StandIn
     Public Class CameraServer
         Private Shared ReadOnly DrawLock As New Object() ' libgdiplus is happier drawing one picture at a time
+        ''' <summary>Name and time in the picture: set by the console program only. Text drawing
+        ''' (pango) is not safe beside another thread's, such as the UI thread of an in-process test.</summary>
+        Public Shared Labelled As Boolean
         Private ReadOnly _listener As LoopbackListener
         Private ReadOnly _name, _user, _password As String
         Private _motion As Integer ' 0/1, read and written with Interlocked
@@ -130,7 +133,7 @@ Namespace StandIn
             stream.Flush()
         End Sub
 
-        ''' <summary>A 320x240 grey scene, the name and the time; with Motion a white 60x60 block
+        ''' <summary>A 320x240 grey scene, with Labelled the name and the time; with Motion a white 60x60 block
         ''' jumping to one of 7 positions every 200 ms, so frames 200 ms apart differ strongly.</summary>
         Private Function Picture() As Byte()
             SyncLock DrawLock
@@ -141,10 +144,12 @@ Namespace StandIn
                         g.FillEllipse(light, 200, 30, 80, 80)
                         g.FillRectangle(dark, 0, 215, 320, 25)
                     End Using
-                    Using big As New Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold), small As New Font(FontFamily.GenericSansSerif, 8)
-                        g.DrawString(_name, big, Brushes.Black, 8, 8)
-                        g.DrawString(DateTime.Now.ToString("HH:mm:ss"), small, Brushes.Black, 262, 222)
-                    End Using
+                    If Labelled Then
+                        Using big As New Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold), small As New Font(FontFamily.GenericSansSerif, 8)
+                            g.DrawString(_name, big, Brushes.Black, 8, 8)
+                            g.DrawString(DateTime.Now.ToString("HH:mm:ss"), small, Brushes.Black, 262, 222)
+                        End Using
+                    End If
                     If Motion Then
                         Dim stepIndex = (DateTime.UtcNow.Ticks \ TimeSpan.TicksPerMillisecond \ 200) Mod 7
                         g.FillRectangle(Brushes.White, CInt(stepIndex * 260 \ 6), 130, 60, 60)

@@ -28,6 +28,7 @@ Namespace StandIn
             End Try
             If cameras.Count = 0 Then cameras.AddRange({"8081", "8082"})
 
+            CameraServer.Labelled = True
             Try
                 For Each spec In cameras
                     Dim colon = spec.IndexOf(":"c)
