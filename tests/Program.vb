@@ -56,10 +56,7 @@ Public Module Program
     End Function
 
     Public Sub OnUi(ByVal a As Action)
-        OnUi(Function()
-                 a()
-                 Return True
-             End Function)
+        If Main.InvokeRequired Then Done(Later(a)) Else a()
     End Sub
 
     ''' <summary>Starts a step that opens a modal dialog; Done waits for it.</summary>
